@@ -60,7 +60,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 							throw new InvalidOperationException("Podana wartość o liczbie znaków większej niż oczekiwana.");
 						}
 						val = value.ToString();
-						foreach (int i in CheckedIndices)
+						foreach (int i in new System.Collections.ArrayList(CheckedIndices))
 						{
 							SetItemChecked(i, false);
 						}
@@ -109,7 +109,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 			if (e.NewValue == CheckState.Checked &&
 				CheckedIndices.Count >= MaxSelected)
 			{
-				foreach (int i in CheckedIndices)
+				foreach (int i in new System.Collections.ArrayList(CheckedIndices))
 				{
 					SetItemChecked(i, false);
 				}
@@ -190,7 +190,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 					SelectedValue = e.KeyChar.ToString();
 					if (val.TrimEnd(NullChar).Length == MaxSelected)
 					{
-						foreach (int i in CheckedIndices)
+						foreach (int i in new System.Collections.ArrayList(CheckedIndices))
 						{
 							SetItemChecked(i, false);
 						}
