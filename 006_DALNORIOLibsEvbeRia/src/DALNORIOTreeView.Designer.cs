@@ -55,7 +55,7 @@ namespace DALNORIO.Libs.EvbeRia
 			this.tableLayoutPanel1.ColumnStyles.Add(new System.Windows.Forms.ColumnStyle());
 			this.tableLayoutPanel1.Controls.Add(this.SearchInput, 1, 0);
 			this.tableLayoutPanel1.Controls.Add(this.pictureBox1, 0, 0);
-			this.tableLayoutPanel1.Controls.Add(this.treeView, 1, 1);
+			this.tableLayoutPanel1.Controls.Add(this.treeView, 0, 1);
 			this.tableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill;
 			this.tableLayoutPanel1.Location = new System.Drawing.Point(0, 0);
 			this.tableLayoutPanel1.Name = "tableLayoutPanel1";

@@ -29,11 +29,13 @@ namespace ControlsExample
         private readonly DataSearchBox court = new DataSearchBox();
         private readonly SearchListItem chosenCourt = new SearchListItem();
         private readonly FormatNumericUpDown.FormatNumericUpDown number = new FormatNumericUpDown.FormatNumericUpDown();
+        private readonly DALNORIOTreeView tree;
+        private string treeSelection = "(brak)";
 
-        public ExampleForm()
+        public ExampleForm(string connectionString)
         {
             this.Text = "DALNORIO.Libs.EvbeRia i FormatNumericUpDown - przykład";
-            this.ClientSize = new Size(760, 560);
+            this.ClientSize = new Size(760, 820);
 
             this.table.Dock = DockStyle.Fill;
             this.table.ColumnCount = 2;
@@ -116,6 +118,17 @@ namespace ControlsExample
             this.number.TextChanged += (s, e) => this.ShowValues();
             this.AddRow("FormatNumericUpDown: numer z zerami wiodącymi", this.number);
 
+            // Procedure drzewo_sadow from tree.sql: courts and their departments.
+            this.tree = new DALNORIOTreeView { SourceProc = "drzewo_sadow", SourceValueColumns = new[] { "sad", "wydz" }, SourceDisplayColumns = new[] { "sad_nazwa", "wydz_nazwa" }, AttributeColumns = new[] { "ozn_wydz" }, ConnectionString = connectionString };
+            this.tree.Size = new Size(300, 200);
+            this.tree.TreeviewSelect += (s, e) =>
+            {
+                this.treeSelection = string.Join("/", e.Selection) + " (" + e.Attributes["ozn_wydz"] + ")";
+                this.ShowValues();
+            };
+            this.tree.Fill();
+            this.AddRow("DALNORIOTreeView: sądy i wydziały z procedury (szukaj np. \"rodzin\")", this.tree);
+
             this.values.AutoSize = true;
             this.values.Font = new Font("Courier New", 9f);
             this.table.RowStyles.Add(new RowStyle(SizeType.Percent, 100f));
@@ -171,7 +184,7 @@ namespace ControlsExample
         private void ShowValues()
         {
             this.values.Text = string.Format(
-                "Wartości:\n  miejscowość = {0}\n  kod = {1}\n  kwota = {2}\n  data = {3:yyyy-MM-dd}\n  rodzaj = {4}\n  przyczyny = {5}\n  sąd = {6}\n  numer = {7} (tekst \"{8}\")",
+                "Wartości:\n  miejscowość = {0}\n  kod = {1}\n  kwota = {2}\n  data = {3:yyyy-MM-dd}\n  rodzaj = {4}\n  przyczyny = {5}\n  sąd = {6}\n  numer = {7} (tekst \"{8}\")\n  drzewo = {9}",
                 this.town.Value,
                 this.postCode.Value ?? "(brak)",
                 this.amount.Value ?? "(brak)",
@@ -180,7 +193,8 @@ namespace ControlsExample
                 this.reasons.Value,
                 this.court.Value ?? "(brak)",
                 this.number.Value,
-                this.number.Text);
+                this.number.Text,
+                this.treeSelection);
         }
     }
 }
