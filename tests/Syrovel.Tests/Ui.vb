@@ -73,6 +73,8 @@ Friend NotInheritable Class Dialogs
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
+    ''' <summary>The title of each message box, in the order of Texts.</summary>
+    Public ReadOnly Captions As New List(Of String)
     Private ReadOnly _timer As New Timer With {.Interval = 50}
     Private ReadOnly _actions As New Dictionary(Of Type, Action(Of Form))
     Private ReadOnly _seen As New Dictionary(Of Form, Date)
@@ -81,6 +83,11 @@ Friend NotInheritable Class Dialogs
         AddHandler _timer.Tick, AddressOf Tick
         _timer.Start()
     End Sub
+
+    ''' <summary>
+    ''' The button message boxes are answered with (e.g. DialogResult.No); None closes them unanswered.
+    ''' </summary>
+    Public Property Answer As DialogResult = DialogResult.None
 
     Public Sub OnOpen(Of T As Form)(action As Action(Of T))
         _actions(GetType(T)) = Sub(f) action(CType(f, T))
@@ -95,7 +102,9 @@ Friend NotInheritable Class Dialogs
             If f.GetType().Name = "MessageBoxForm" Then
                 If Not f.Visible Then Continue For
                 Texts.Add(Ui.Part(Of String)(f, "msgbox_text"))
-                f.Close()
+                Captions.Add(f.Text)
+                Dim button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Answer.ToString())
+                If Answer <> DialogResult.None AndAlso button IsNot Nothing Then button.PerformClick() Else f.Close()
             ElseIf f.Modal AndAlso f.Visible Then
                 If Not _seen.ContainsKey(f) Then
                     _seen(f) = Now

@@ -62,6 +62,12 @@ Partial Public Class FrmRozwody
             _connectionString = value
         End Set
     End Property
+End Class
+
+''' <summary>
+''' Used by both cards, FrmRozwody and FrmSeparacje.
+''' </summary>
+Public Module KartyWspolne
     ''' <summary>
     ''' Reports only the first failed rule in a message box. kogo is used only in the message text.
     ''' </summary>
@@ -148,11 +154,11 @@ Partial Public Class FrmRozwody
 
     End Function
     ''' <summary>
-    ''' Returns True when at least one row matches all five key fields. If the query throws, the
-    ''' error is shown and False comes back, the same as "not stored".
+    ''' Returns True when at least one row of tabela (rozwody, separacje) matches all five key
+    ''' fields. If the query throws, the error is shown and False comes back, the same as "not stored".
     ''' </summary>
-    Public Function check_document(ByVal connetionString As String, ByVal siedzs As String, ByVal nr_wydz As String, ByVal ozn_wydz As String, ByVal nr_spr As String, ByVal rok_spr As String)
-        Dim sql As String = "select * from rozwody where siedzs=@siedzs and nr_wydz=@nr_wydz and ozn_wydz=@ozn_wydz and nr_spr=@nr_spr and rok_spr=@rok_spr"
+    Public Function check_document(ByVal connetionString As String, ByVal siedzs As String, ByVal nr_wydz As String, ByVal ozn_wydz As String, ByVal nr_spr As String, ByVal rok_spr As String, Optional ByVal tabela As String = "rozwody")
+        Dim sql As String = "select * from " & tabela & " where siedzs=@siedzs and nr_wydz=@nr_wydz and ozn_wydz=@ozn_wydz and nr_spr=@nr_spr and rok_spr=@rok_spr"
         Dim result As Boolean = False
         Dim scomm As SqlCommand
         Dim reader As SqlDataReader
@@ -250,9 +256,9 @@ Partial Public Class FrmRozwody
     End Sub
     ''' <summary>
     ''' Same as laduj_do_combo with a blank entry, plus typed-text suggestions drawn from the loaded
-    ''' items.
+    ''' items. parametry carry the values the query takes.
     ''' </summary>
-    Public Sub laduj_do_combo_terc(ByVal connetionString As String, ByVal sql As String, ByVal combo As ComboBox)
+    Public Sub laduj_do_combo_terc(ByVal connetionString As String, ByVal sql As String, ByVal combo As ComboBox, ByVal ParamArray parametry() As SqlParameter)
         combo.DataSource = Nothing
 
         Dim comm As SqlCommand
@@ -261,6 +267,7 @@ Partial Public Class FrmRozwody
         Try
             conn.Open()
             comm = New SqlCommand(sql, conn)
+            comm.Parameters.AddRange(parametry)
             reader = comm.ExecuteReader
             If reader.HasRows = True Then
                 Dim dict As New Dictionary(Of String, String)
@@ -283,6 +290,131 @@ Partial Public Class FrmRozwody
 
     End Sub
 
+    ''' <summary>
+    ''' Lists of a Polish address (woj -> pow -> gmi -> miejsc) and of the registry office (woj_usc ->
+    ''' miejsc_usc). Each list below the voivodeships takes the code chosen one level up as @kod:
+    ''' a district is woj + pow (4 characters), a commune woj + pow + gmi + rodz (7), a locality its
+    ''' SIMC symbol.
+    ''' </summary>
+    Public Const SQL_WOJ As String = "select woj, nazwa from terc where pow is null order by woj"
+    Public Const SQL_POW As String = "select woj + pow, nazwa from terc where woj=@kod and pow is not null and gmi is null order by nazwa"
+    Public Const SQL_GMI As String = "select woj + pow + gmi + rodz, nazwa from terc where woj + pow=@kod and gmi is not null order by nazwa"
+    Public Const SQL_MIEJSC As String = "select sym, nazwa from simc where woj + pow + gmi + rodz_gmi=@kod order by nazwa"
+    Public Const SQL_USC As String = "select kodusc, nazwa from usc_gs_usc where nr_woj=@kod order by nazwa"
+
+    ''' <summary>
+    ''' Reloads podrzedna with the entries under the code chosen in nadrzedna; with none chosen it is
+    ''' left empty. The levels further down (nizsze) are emptied first, as an emptied list raises no
+    ''' SelectedIndexChanged under Mono.
+    ''' </summary>
+    Public Sub laduj_podrzedna(ByVal connetionString As String, ByVal sql As String, ByVal nadrzedna As ComboBox, ByVal podrzedna As ComboBox, ByVal ParamArray nizsze() As ComboBox)
+        For Each combo As ComboBox In nizsze
+            combo.DataSource = Nothing
+        Next
+        laduj_do_combo_terc(connetionString, sql, podrzedna, New SqlParameter("@kod", If(nadrzedna.SelectedValue, "")))
+    End Sub
+
+    ''' <summary>
+    ''' A Polish address (country 616) is chosen through the voivodeship, district, commune and
+    ''' locality lists; for any other country they are emptied and locked.
+    ''' </summary>
+    Public Sub adres_wg_kraju(ByVal connetionString As String, ByVal kraj As ComboBox, ByVal woj As ComboBox, ByVal pow As ComboBox, ByVal gmi As ComboBox, ByVal miejsc As ComboBox)
+        Dim polski As Boolean = CStr(kraj.SelectedValue) = "616"
+        For Each combo As ComboBox In {woj, pow, gmi, miejsc}
+            combo.DataSource = Nothing
+            combo.Enabled = polski
+        Next
+        If polski Then laduj_do_combo_terc(connetionString, SQL_WOJ, woj)
+    End Sub
+
+    ''' <summary>
+    ''' Fills zrodlo with the sources of income allowed for the status chosen in status, as
+    ''' FrmRozwody.status_m_SelectedIndexChanged does for zrodlo_m.
+    ''' </summary>
+    Public Sub zrodlo_wg_statusu(ByVal connetionString As String, ByVal status As ComboBox, ByVal zrodlo As ComboBox)
+        Select Case status.SelectedValue
+            Case "A"
+                laduj_do_combo(connetionString, "select kod_nume, nazwa from usc_kody where grupa=903 and kod_nume in ('1','2','3','4','N')", zrodlo)
+                zrodlo.Enabled = True
+            Case "B"
+                laduj_do_combo(connetionString, "select kod_nume, nazwa from usc_kody where grupa=903 and kod_nume in ('0')", zrodlo)
+                zrodlo.Enabled = False
+                zrodlo.SelectedValue = "0"
+            Case "C"
+                laduj_do_combo(connetionString, "select kod_nume, nazwa from usc_kody where grupa=903 and kod_nume in ('5','6','7','N')", zrodlo)
+                zrodlo.Enabled = True
+            Case "D"
+                laduj_do_combo(connetionString, "select kod_nume, nazwa from usc_kody where grupa=903 and kod_nume in ('1','2','3','4','5','6','7','A','B','C','X')", zrodlo)
+                zrodlo.Enabled = True
+            Case "N"
+                laduj_do_combo(connetionString, "select kod_nume, nazwa from usc_kody where grupa=903 and kod_nume in ('N')", zrodlo)
+                zrodlo.Enabled = False
+                zrodlo.SelectedValue = "N"
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The act number is entered in one format at a time: panel_stary (voivodeship, office, year,
+    ''' number) with rd_poprzedni, panel_nowy (the 25-character number) with rd_nowy.
+    ''' </summary>
+    Public Sub format_aktu(ByVal rd_nowy As RadioButton, ByVal rd_poprzedni As RadioButton, ByVal panel_nowy As Panel, ByVal panel_stary As Panel)
+        panel_nowy.Enabled = rd_nowy.Checked
+        panel_stary.Enabled = rd_poprzedni.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The first column of the query's first row, or "" when there is none or the query fails (the
+    ''' error is shown), as FrmRozwody.skalar does.
+    ''' </summary>
+    Public Function skalar(ByVal connetionString As String, ByVal sql As String, ByVal ParamArray parametry() As SqlParameter) As Object
+        Dim x As String = ""
+        Dim cn As New SqlConnection(connetionString)
+        Try
+            cn.Open()
+            Dim cmd As New SqlCommand(sql, cn)
+            cmd.Parameters.AddRange(parametry)
+            x = cmd.ExecuteScalar
+            cmd.Dispose()
+            cn.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Return x
+    End Function
+
+    ''' <summary>
+    ''' Stores a card in tabela (rozwody, separacje): an INSERT when nowy, else an UPDATE of the row
+    ''' with the five keys given in pola. pola maps each column to its value; Nothing and "" are
+    ''' stored as NULL. If the statement fails, the error is shown and False comes back.
+    ''' </summary>
+    Public Function zapisz_karte(ByVal connetionString As String, ByVal tabela As String, ByVal nowy As Boolean, ByVal pola As Dictionary(Of String, Object)) As Boolean
+        Dim klucze() As String = {"siedzs", "nr_wydz", "ozn_wydz", "nr_spr", "rok_spr"}
+        Dim sql As String
+        If nowy Then
+            sql = "insert into " & tabela & " (" & String.Join(", ", pola.Keys) & ") values (@" & String.Join(", @", pola.Keys) & ")"
+        Else
+            sql = "update " & tabela & " set " & String.Join(", ", pola.Keys.Except(klucze).Select(Function(k) k & "=@" & k)) &
+                  " where " & String.Join(" and ", klucze.Select(Function(k) k & "=@" & k))
+        End If
+        Dim conn As New SqlConnection(connetionString)
+        Try
+            conn.Open()
+            Dim comm As New SqlCommand(sql, conn)
+            For Each pole In pola
+                comm.Parameters.AddWithValue("@" & pole.Key, If(pole.Value Is Nothing OrElse pole.Value.ToString = "", DBNull.Value, pole.Value))
+            Next
+            comm.ExecuteNonQuery()
+            comm.Dispose()
+            conn.Close()
+            Return True
+        Catch exc As Exception
+            MsgBox(exc.Message)
+            Return False
+        End Try
+    End Function
+End Module
+
+Partial Public Class FrmRozwody
     Private Sub FrmRozwody_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Raised on every close, whatever caused it.
         Dim exitHandler As New exitHandler(False, 1)

@@ -100,6 +100,7 @@ Partial Public Class FrmRozwody
         ' Only countries flagged with obyw=1 are offered for citizenship.
         laduj_do_combo(_connectionString, "select symbol, nazwapl + ' (' + symbol + ')' as nazwa from kraje where obyw=1 order by sort, nazwa", obyw_m)
         laduj_do_combo(_connectionString, "select symbol, nazwapl + ' (' + symbol + ')' as nazwa from kraje where obyw=1 order by sort, nazwa", obyw_k)
+        laduj_do_combo_terc(_connectionString, SQL_WOJ, woj_usc)
 
         ' The document is loaded only after every list is filled, so the SelectedValue assignments
         ' can find their items.
@@ -361,6 +362,47 @@ Partial Public Class FrmRozwody
 
     End Sub
     ''' <summary>
+    ''' Zapisz: the validators in turn, then the card into rozwody, each column from the control
+    ''' laduj_dokument reads it back into. A new card becomes a stored one, so the next Zapisz
+    ''' updates it.
+    ''' </summary>
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+        If kontrola_puste() = False Then Exit Sub
+        If kontrola_bledy() = False Then Exit Sub
+        If kontrola_ostrzezenia() = False Then Exit Sub
+        If _new_record Then
+            _siedzs = ToolStripStatusLabel1.Text
+            _nr_wydz = nr_wydz_sadu.Text
+            _ozn_wydz = ozn_wyd_sadu.SelectedValue
+            _nr_spr = nr_sprawy.Text
+            _rok_spr = rok_sprawy.Text
+        End If
+        ' Only the act number format chosen by the radio buttons is stored.
+        Dim pola As New Dictionary(Of String, Object) From {
+            {"siedzs", _siedzs}, {"nr_wydz", _nr_wydz}, {"ozn_wydz", _ozn_wydz}, {"nr_spr", _nr_spr}, {"rok_spr", _rok_spr},
+            {"rok", rok_sprawozd.Value}, {"kw", kwartal_sprawozd.SelectedValue},
+            {"rezerwa1", global_rezerwa1}, {"rezerwa2", global_rezerwa2}, {"rezerwa3", global_rezerwa3},
+            {"dwyr", data_wydania_wyroku.Value}, {"dupr", data_uprawo_wyroku.Value}, {"dpow", data_wniesienia_pow.Value}, {"dmal", data_zaw_mal.Value},
+            {"idusc", If(rd_poprzedni.Checked, miejsc_usc.SelectedValue, Nothing)},
+            {"idaktm_rk", If(rd_poprzedni.Checked, rok_akt_usc.Text, Nothing)},
+            {"idaktm_nr", If(rd_poprzedni.Checked, num_akt_usc.Text, Nothing)},
+            {"idaktm_busc", If(rd_nowy.Checked, num_akt_usc_busc.Text, Nothing)},
+            {"wniosek", kto_zlozyl.SelectedValue}, {"sep", czy_separacja.SelectedValue}, {"dsep", data_orz_sep.Value},
+            {"pow", pow.SelectedValue}, {"win", wina.SelectedValue}, {"orzr", orzecz_pow.SelectedValue},
+            {"przy1", przy1.SelectedValue}, {"przy2", przy2.SelectedValue}, {"przy3", przy3.SelectedValue},
+            {"ld", liczba_dzieci.Value},
+            {"dur1", dziecko1.Value}, {"dur2", dziecko2.Value}, {"dur3", dziecko3.Value}, {"dur4", dziecko4.Value},
+            {"dur5", dziecko5.Value}, {"dur6", dziecko6.Value}, {"dur7", dziecko7.Value}, {"dur8", dziecko8.Value},
+            {"wl1", wladz_rodz1.SelectedValue}, {"wl2", wladz_rodz2.SelectedValue}, {"wl3", wladz_rodz3.SelectedValue},
+            {"porozumienie", porozumienie.SelectedValue}, {"ali", ali.Value},
+            {"lok", lokal_mie.SelectedValue}, {"orzm", orzeczenie_mie.SelectedValue},
+            {"durm", data_ur_m.Value}, {"pesm", pesel_m.Text}, {"wym", wyksz_m.SelectedValue}, {"statusm", status_m.SelectedValue}, {"zum", zrodlo_m.SelectedValue},
+            {"zammz", kraj_m.SelectedValue}, {"zamm", gmi_m.SelectedValue}, {"sym_zamm", miejsc_m.SelectedValue}, {"sobym", obyw_m.SelectedValue},
+            {"durk", data_ur_k.Value}, {"pesk", pesel_k.Text}, {"wyk", wyksz_k.SelectedValue}, {"statusk", status_k.SelectedValue}, {"zuk", zrodlo_k.SelectedValue},
+            {"zamkz", kraj_k.SelectedValue}, {"zamk", gmi_k.SelectedValue}, {"sym_zamk", miejsc_k.SelectedValue}, {"sobyk", obyw_k.SelectedValue}}
+        If zapisz_karte(_connectionString, "rozwody", _new_record, pola) Then _new_record = False
+    End Sub
+    ''' <summary>
     ''' The same empty-string-on-error rule applies here. This overload takes no query parameters.
     ''' </summary>
     Public Function skalar(connetionString As String, sql As String)
@@ -448,19 +490,19 @@ Partial Public Class FrmRozwody
         ' Unlike myLeft, this does not clamp, so length must not exceed str.Length.
         Return str.Substring(str.Length - length, length)
     End Function
-    Private Sub ozn_wyd_sadu_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ozn_wyd_sadu_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ozn_wyd_sadu.SelectedIndexChanged
         ' sygn1 holds the department number plus designation, which is the prefix checked when
         ' adding.
         sygn1.Value = nr_wydz_sadu.Text & ozn_wyd_sadu.SelectedValue
         sygnatura_sprawy.Text = sygn()
     End Sub
-    Private Sub nr_sprawy_TextChanged(sender As Object, e As EventArgs)
+    Private Sub nr_sprawy_TextChanged(sender As Object, e As EventArgs) Handles nr_sprawy.TextChanged
         sygnatura_sprawy.Text = sygn()
     End Sub
-    Private Sub rok_sprawy_TextChanged(sender As Object, e As EventArgs)
+    Private Sub rok_sprawy_TextChanged(sender As Object, e As EventArgs) Handles rok_sprawy.TextChanged
         sygnatura_sprawy.Text = sygn()
     End Sub
-    Private Sub dopisz_Click(sender As Object, e As EventArgs)
+    Private Sub dopisz_Click(sender As Object, e As EventArgs) Handles dopisz.Click
 
         Dim bt As String = ""
         ' An empty s3 is rejected with the same message, because the reference cannot match
@@ -506,7 +548,7 @@ Partial Public Class FrmRozwody
             panel_usc.Enabled = False
         End If
     End Sub
-    Private Sub liczba_dzieci_Leave(sender As Object, e As EventArgs)
+    Private Sub liczba_dzieci_Leave(sender As Object, e As EventArgs) Handles liczba_dzieci.Leave
         ' Leaving the field empty resets the number of children to 0.
         If liczba_dzieci.Text.Length = 0 Then liczba_dzieci.Value = 0
     End Sub

@@ -7,7 +7,7 @@ Partial Public Class FrmRozwody
     Inherits System.Windows.Forms.Form
 
     'Zmiana ilości dzieci
-    Private Sub liczba_dzieci_TextChanged(sender As Object, e As EventArgs)
+    Private Sub liczba_dzieci_TextChanged(sender As Object, e As EventArgs) Handles liczba_dzieci.TextChanged
         ' An empty or negative count skips the whole handler, so every dependent field keeps its
         ' previous state and values.
         If liczba_dzieci.Text.Length > 0 And liczba_dzieci.Value >= 0 Then
@@ -256,7 +256,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     'Władza rodzina nad małoletnimi - indeks 1
-    Private Sub wladz_rodz1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub wladz_rodz1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles wladz_rodz1.SelectedIndexChanged
         If liczba_dzieci.Text.Length > 0 And liczba_dzieci.Value >= 0 Then
             Select Case liczba_dzieci.Value
                 ' With fewer than two children a second slot has no use, so it is fixed at '0'.
@@ -348,7 +348,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     'Władza rodzicielska nad małoletnimi - indeks 2
-    Private Sub wladz_rodz2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub wladz_rodz2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles wladz_rodz2.SelectedIndexChanged
         If liczba_dzieci.Text.Length > 0 And liczba_dzieci.Value >= 0 Then
             Select Case liczba_dzieci.Value
                 ' With two or fewer children a third slot has no use, so it stays fixed at '0'.
@@ -391,7 +391,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     'Czy separacja
-    Private Sub czy_separacja_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub czy_separacja_SelectedIndexChanged(sender As Object, e As EventArgs) Handles czy_separacja.SelectedIndexChanged
         ' The date field is enabled only for value "1". Any other value, including no selection,
         ' disables it and clears the date so none is stored without a separation.
         If czy_separacja.SelectedValue = "1" Then
@@ -403,7 +403,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     'Lokal mieszkalny
-    Private Sub lokal_mie_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lokal_mie_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lokal_mie.SelectedIndexChanged
         ' For "1" every group-902 code except 'N' is offered. Any other value leaves only 'N' and
         ' locks the field.
         If lokal_mie.SelectedValue = "1" Then
@@ -416,7 +416,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     'Status meldunkowy
-    Private Sub status_m_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub status_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles status_m.SelectedIndexChanged
         ' Each status allows its own subset of group-903 codes. A value outside A, B, C, D and N,
         ' or no selection, leaves zrodlo_m exactly as it was.
         Select Case status_m.SelectedValue
@@ -442,5 +442,46 @@ Partial Public Class FrmRozwody
         End Select
     End Sub
 
+    'Status meldunkowy (kobieta)
+    Private Sub status_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles status_k.SelectedIndexChanged
+        zrodlo_wg_statusu(_connectionString, status_k, zrodlo_k)
+    End Sub
+
+    'Miejsce zamieszkania: kraj -> województwo -> powiat -> gmina -> miejscowość
+    Private Sub kraj_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles kraj_m.SelectedIndexChanged
+        adres_wg_kraju(_connectionString, kraj_m, woj_m, pow_m, gmi_m, miejsc_m)
+    End Sub
+    Private Sub woj_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles woj_m.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_POW, woj_m, pow_m, gmi_m, miejsc_m)
+    End Sub
+    Private Sub pow_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles pow_m.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_GMI, pow_m, gmi_m, miejsc_m)
+    End Sub
+    Private Sub gmi_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles gmi_m.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_MIEJSC, gmi_m, miejsc_m)
+    End Sub
+    Private Sub kraj_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles kraj_k.SelectedIndexChanged
+        adres_wg_kraju(_connectionString, kraj_k, woj_k, pow_k, gmi_k, miejsc_k)
+    End Sub
+    Private Sub woj_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles woj_k.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_POW, woj_k, pow_k, gmi_k, miejsc_k)
+    End Sub
+    Private Sub pow_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles pow_k.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_GMI, pow_k, gmi_k, miejsc_k)
+    End Sub
+    Private Sub gmi_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles gmi_k.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_MIEJSC, gmi_k, miejsc_k)
+    End Sub
+
+    'Urząd stanu cywilnego: województwo -> urząd, format numeru aktu, grupa dostępna po podaniu daty zawarcia małżeństwa
+    Private Sub woj_usc_SelectedIndexChanged(sender As Object, e As EventArgs) Handles woj_usc.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_USC, woj_usc, miejsc_usc)
+    End Sub
+    Private Sub rd_CheckedChanged(sender As Object, e As EventArgs) Handles rd_nowy.CheckedChanged, rd_poprzedni.CheckedChanged
+        format_aktu(rd_nowy, rd_poprzedni, panel_nowy, panel_stary)
+    End Sub
+    Private Sub data_zaw_mal_PropertyChanged(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles data_zaw_mal.PropertyChanged
+        panel_usc.Enabled = data_zaw_mal.Value IsNot Nothing
+    End Sub
 End Class
 End Namespace

@@ -129,7 +129,7 @@ Partial Public Class FrmRozwody
     ''' "N" and empty in przy2 are copied into przy3 and lock it; any other value unlocks przy3 but
     ''' leaves whatever it held.
     ''' </summary>
-    Private Sub przy2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub przy2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles przy2.SelectedIndexChanged
         If przy2.SelectedValue = "N" Or przy2.SelectedValue = "" Then
             Select Case przy2.SelectedValue
                 Case "N"
@@ -147,7 +147,7 @@ Partial Public Class FrmRozwody
     ''' Clearing przy1 clears and locks both later fields; choosing a value unlocks only przy2,
     ''' since przy3 stays governed by przy2.
     ''' </summary>
-    Private Sub przy1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub przy1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles przy1.SelectedIndexChanged
         If przy1.SelectedValue = "" Then
             przy2.SelectedValue = ""
             przy3.SelectedValue = ""

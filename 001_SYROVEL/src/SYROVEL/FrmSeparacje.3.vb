@@ -467,7 +467,7 @@ Partial Public Class FrmSeparacje
     ''' The maintenance source list in group 903 depends on status_m. Any status other than A, B, C,
     ''' D or N leaves zrodlo_m unchanged.
     ''' </summary>
-    Private Sub status_m_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub status_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles status_m.SelectedIndexChanged
         Select Case status_m.SelectedValue
             Case "A"
                 laduj_do_combo(_connectionString, "select kod_nume, nazwa from usc_kody where grupa=903 and kod_nume in ('1','2','3','4','N')", zrodlo_m)
@@ -491,6 +491,45 @@ Partial Public Class FrmSeparacje
                 zrodlo_m.Enabled = False
                 zrodlo_m.SelectedValue = "N"
         End Select
+    End Sub
+
+    ' The woman's source of income, the addresses and the registry office work as on the D-R1 card
+    ' (FrmRozwody.4.vb), through the shared KartyWspolne.
+    Private Sub status_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles status_k.SelectedIndexChanged
+        zrodlo_wg_statusu(_connectionString, status_k, zrodlo_k)
+    End Sub
+    Private Sub kraj_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles kraj_m.SelectedIndexChanged
+        adres_wg_kraju(_connectionString, kraj_m, woj_m, pow_m, gmi_m, miejsc_m)
+    End Sub
+    Private Sub woj_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles woj_m.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_POW, woj_m, pow_m, gmi_m, miejsc_m)
+    End Sub
+    Private Sub pow_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles pow_m.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_GMI, pow_m, gmi_m, miejsc_m)
+    End Sub
+    Private Sub gmi_m_SelectedIndexChanged(sender As Object, e As EventArgs) Handles gmi_m.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_MIEJSC, gmi_m, miejsc_m)
+    End Sub
+    Private Sub kraj_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles kraj_k.SelectedIndexChanged
+        adres_wg_kraju(_connectionString, kraj_k, woj_k, pow_k, gmi_k, miejsc_k)
+    End Sub
+    Private Sub woj_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles woj_k.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_POW, woj_k, pow_k, gmi_k, miejsc_k)
+    End Sub
+    Private Sub pow_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles pow_k.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_GMI, pow_k, gmi_k, miejsc_k)
+    End Sub
+    Private Sub gmi_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles gmi_k.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_MIEJSC, gmi_k, miejsc_k)
+    End Sub
+    Private Sub woj_usc_SelectedIndexChanged(sender As Object, e As EventArgs) Handles woj_usc.SelectedIndexChanged
+        laduj_podrzedna(_connectionString, SQL_USC, woj_usc, miejsc_usc)
+    End Sub
+    Private Sub rd_CheckedChanged(sender As Object, e As EventArgs) Handles rd_nowy.CheckedChanged, rd_poprzedni.CheckedChanged
+        format_aktu(rd_nowy, rd_poprzedni, panel_nowy, panel_stary)
+    End Sub
+    Private Sub data_zaw_mal_PropertyChanged(sender As Object, e As System.ComponentModel.PropertyChangedEventArgs) Handles data_zaw_mal.PropertyChanged
+        panel_usc.Enabled = data_zaw_mal.Value IsNot Nothing
     End Sub
 
 End Class

@@ -146,7 +146,7 @@ Partial Public Class FrmSeparacje
         End If
     End Sub
 
-    Private Sub pesel_m_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub pesel_m_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles pesel_m.KeyPress
         ' Backspace must stay allowed. Char.IsNumber also accepts non-ASCII numerals, unlike the
         ' '0'-'9' check in usc_nx_KeyPress.
         If (e.KeyChar <> ChrW(Keys.Back)) Then
@@ -157,7 +157,7 @@ Partial Public Class FrmSeparacje
 
     End Sub
 
-    Private Sub pesel_k_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub pesel_k_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles pesel_k.KeyPress
         If (e.KeyChar <> ChrW(Keys.Back)) Then
             If Not Char.IsNumber(e.KeyChar) Then
                 e.Handled = True
@@ -165,7 +165,7 @@ Partial Public Class FrmSeparacje
         End If
     End Sub
 
-    Private Sub pes_niedotyczy_m_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pes_niedotyczy_m_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pes_niedotyczy_m.CheckedChanged
         ' Checking the box discards the typed number. Unchecking re-enables the field but leaves
         ' it empty.
         If pes_niedotyczy_m.Checked = True Then
@@ -177,7 +177,7 @@ Partial Public Class FrmSeparacje
         End If
     End Sub
 
-    Private Sub pes_niedotyczy_k_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub pes_niedotyczy_k_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pes_niedotyczy_k.CheckedChanged
         If pes_niedotyczy_k.Checked = True Then
             pesel_k.Enabled = False
             pesel_k.Value = ""
@@ -186,7 +186,7 @@ Partial Public Class FrmSeparacje
         End If
     End Sub
 
-    Private Sub usc_nx_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub usc_nx_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles usc_n1.KeyPress, usc_n4.KeyPress, usc_n3.KeyPress
         ' Key code 8 is Backspace. Only '0' to '9' (codes 48 to 57) get through.
         If (Asc(e.KeyChar) <> 8) Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
@@ -195,7 +195,7 @@ Partial Public Class FrmSeparacje
         End If
     End Sub
 
-    Private Sub usc_nx_leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub usc_nx_leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles usc_n1.Leave, usc_n4.Leave, usc_n3.Leave
         Dim send As DALNORIO.Libs.EvbeRia.DataControls.DataTextBox = CType(sender, DALNORIO.Libs.EvbeRia.DataControls.DataTextBox)
         ' Pads to six digits, so "42" becomes "000042". An empty usc_n4 becomes "000000" and then
         ' counts as filled below.
@@ -212,19 +212,19 @@ Partial Public Class FrmSeparacje
         End If
     End Sub
 
-    Private Sub s2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub s2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles s2.KeyPress
         If (Asc(e.KeyChar) <> 8) Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
                 e.Handled = True
             End If
         End If
     End Sub
-    Private Sub s2_Leave(sender As Object, e As EventArgs)
+    Private Sub s2_Leave(sender As Object, e As EventArgs) Handles s2.Leave
         ' Left-pads with zeros to four characters, so "7" becomes "0007". Longer text is left
         ' unchanged.
         s2.Text = s2.Text.PadLeft(4, "0"c)
     End Sub
-    Private Sub dzial_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub dzial_SelectedIndexChanged(sender As Object, e As EventArgs) Handles dzial.SelectedIndexChanged
         ' "" and "2" lock and clear the five dependent lists, "1" unlocks them all, and any other
         ' value leaves them unchanged.
         Select Case dzial.SelectedValue

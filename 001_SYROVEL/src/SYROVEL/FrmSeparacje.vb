@@ -149,6 +149,62 @@ Partial Public Class FrmSeparacje
     ''' is explicitly set.
     ''' </summary>
     Dim _new_record As Boolean
+    Public Property PropSiedzs() As String
+        Get
+            Return _siedzs
+        End Get
+        Set(value As String)
+            _siedzs = value
+        End Set
+    End Property
+    Public Property PropNr_wydz() As String
+        Get
+            Return _nr_wydz
+        End Get
+        Set(value As String)
+            _nr_wydz = value
+        End Set
+    End Property
+    Public Property PropOzn_wydz() As String
+        Get
+            Return _ozn_wydz
+        End Get
+        Set(value As String)
+            _ozn_wydz = value
+        End Set
+    End Property
+    Public Property PropNr_spr() As String
+        Get
+            Return _nr_spr
+        End Get
+        Set(value As String)
+            _nr_spr = value
+        End Set
+    End Property
+    Public Property PropRok_spr() As String
+        Get
+            Return _rok_spr
+        End Get
+        Set(value As String)
+            _rok_spr = value
+        End Set
+    End Property
+    Public Property NewRecord() As Boolean
+        Get
+            Return _new_record
+        End Get
+        Set(value As Boolean)
+            _new_record = value
+        End Set
+    End Property
+    Public Property ConnectionString() As String
+        Get
+            Return _connectionString
+        End Get
+        Set(value As String)
+            _connectionString = value
+        End Set
+    End Property
 
     ''' <summary>
     ''' InitializeComponent must run before anything touches a control field, because every

@@ -472,6 +472,56 @@ Public Class GetStatusSesjiRequest
 End Class
 
 '''<summary>
+'''Input parameters
+'''</summary>
+<System.Runtime.Serialization.DataContractAttribute(Namespace:="http://www.stat.gov.pl/"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute()>  _
+Public Class GetStatusSesjiRequestBody
+    
+    '''<summary>
+    '''SessionID uzyskany w czasie uwierzytelniania użytkownika, czyli poprzez zalogowanie.
+    '''</summary>
+    <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=false, Order:=0)>  _
+    Public pSessionID As String
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Sub New(ByVal pSessionID As String)
+        MyBase.New
+        Me.pSessionID = pSessionID
+    End Sub
+End Class
+
+'''<summary>
+'''Określenie stanu sesji
+'''</summary>
+<System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+Public Class GetStatusSesjiResponse
+    
+    '''<summary>
+    '''Output parameters
+    '''</summary>
+    <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetStatusSesjiResponse", Namespace:="http://www.stat.gov.pl/", Order:=0)>  _
+    Public Body As SYROVEL.proxy.GetStatusSesjiResponseBody
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Sub New(ByVal Body As SYROVEL.proxy.GetStatusSesjiResponseBody)
+        MyBase.New
+        Me.Body = Body
+    End Sub
+End Class
+
+'''<summary>
 '''Output parameters
 '''</summary>
 <System.Runtime.Serialization.DataContractAttribute(Namespace:="http://www.stat.gov.pl/"),  _
@@ -528,6 +578,20 @@ Public Class GetStatusUslugiRequest
     Public Sub New(ByVal Body As SYROVEL.proxy.GetStatusUslugiRequestBody)
         MyBase.New
         Me.Body = Body
+    End Sub
+End Class
+
+'''<summary>
+'''Input parameters
+'''</summary>
+<System.Runtime.Serialization.DataContractAttribute(Namespace:="http://www.stat.gov.pl/"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute()>  _
+Public Class GetStatusUslugiRequestBody
+    
+    Public Sub New()
+        MyBase.New
     End Sub
 End Class
 
@@ -591,6 +655,31 @@ Public Class GetStatusUslugiResponseBody
     Public Sub New(ByVal GetStatusUslugiResult As Integer)
         MyBase.New
         Me.GetStatusUslugiResult = GetStatusUslugiResult
+    End Sub
+End Class
+
+'''<summary>
+'''Określenie szyfrowania połączenia
+'''</summary>
+<System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+Public Class GetSzyfrowanieRequest
+    
+    '''<summary>
+    '''Parametry wejściowe
+    '''</summary>
+    <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetSzyfrowanie", Namespace:="http://www.stat.gov.pl/", Order:=0)>  _
+    Public Body As SYROVEL.proxy.GetSzyfrowanieRequestBody
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Sub New(ByVal Body As SYROVEL.proxy.GetSzyfrowanieRequestBody)
+        MyBase.New
+        Me.Body = Body
     End Sub
 End Class
 
@@ -766,6 +855,31 @@ Public Class GetIDZbioruResponse
     Public Sub New(ByVal Body As SYROVEL.proxy.GetIDZbioruResponseBody)
         MyBase.New
         Me.Body = Body
+    End Sub
+End Class
+
+'''<summary>
+'''Output parameters
+'''</summary>
+<System.Runtime.Serialization.DataContractAttribute(Namespace:="http://www.stat.gov.pl/"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute()>  _
+Public Class GetIDZbioruResponseBody
+    
+    '''<summary>
+    '''Zwraca ID zalogowanego zbioru.
+    '''</summary>
+    <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>  _
+    Public GetIDZbioruResult As Integer
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Sub New(ByVal GetIDZbioruResult As Integer)
+        MyBase.New
+        Me.GetIDZbioruResult = GetIDZbioruResult
     End Sub
 End Class
 
@@ -965,6 +1079,56 @@ Public Class PobierzNowyLoginiHasloRequestBody
         MyBase.New
         Me.pObecnyLogin = pObecnyLogin
         Me.pObecneHaslo = pObecneHaslo
+    End Sub
+End Class
+
+'''<summary>
+'''Pobranie nowego loginu i hasła użytkownika
+'''</summary>
+<System.Diagnostics.DebuggerStepThroughAttribute(),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.ServiceModel.MessageContractAttribute(IsWrapped:=false)>  _
+Public Class PobierzNowyLoginiHasloResponse
+    
+    '''<summary>
+    '''Output parameters
+    '''</summary>
+    <System.ServiceModel.MessageBodyMemberAttribute(Name:="PobierzNowyLoginiHasloResponse", Namespace:="http://www.stat.gov.pl/", Order:=0)>  _
+    Public Body As SYROVEL.proxy.PobierzNowyLoginiHasloResponseBody
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Sub New(ByVal Body As SYROVEL.proxy.PobierzNowyLoginiHasloResponseBody)
+        MyBase.New
+        Me.Body = Body
+    End Sub
+End Class
+
+'''<summary>
+'''Output parameters
+'''</summary>
+<System.Runtime.Serialization.DataContractAttribute(Namespace:="http://www.stat.gov.pl/"),  _
+ System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced),  _
+ System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+ System.Diagnostics.DebuggerStepThroughAttribute()>  _
+Public Class PobierzNowyLoginiHasloResponseBody
+    
+    '''<summary>
+    '''Nowy login i hasło użytkownika.
+    '''</summary>
+    <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=false, Order:=0)>  _
+    Public PobierzNowyLoginiHasloResult As String
+    
+    Public Sub New()
+        MyBase.New
+    End Sub
+    
+    Public Sub New(ByVal PobierzNowyLoginiHasloResult As String)
+        MyBase.New
+        Me.PobierzNowyLoginiHasloResult = PobierzNowyLoginiHasloResult
     End Sub
 End Class
 
