@@ -12,12 +12,26 @@ Namespace SYROVEL.proxy
         Public Sub New()
             MyBase.New
         End Sub
+
+        ''' <summary>
+        ''' Under Mono the HTTP request posts its completion to the caller's SynchronizationContext;
+        ''' on the WinForms thread, which is the one waiting, that blocks until the timeout.
+        ''' </summary>
+        Private Function BezKontekstu(Of T)(wywolanie As System.Func(Of T)) As T
+            Dim kontekst = System.Threading.SynchronizationContext.Current
+            System.Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
+                Return wywolanie()
+            Finally
+                System.Threading.SynchronizationContext.SetSynchronizationContext(kontekst)
+            End Try
+        End Function
         
         Public Sub Wyloguj(ByVal pSessionID As String)
             Dim inValue As SYROVEL.proxy.WylogujRequest = New SYROVEL.proxy.WylogujRequest()
             inValue.Body = New SYROVEL.proxy.WylogujRequestBody()
             inValue.Body.pSessionID = pSessionID
-            Dim retVal As SYROVEL.proxy.WylogujResponse = MyBase.Channel.Wyloguj(inValue)
+            Dim retVal As SYROVEL.proxy.WylogujResponse = BezKontekstu(Function() Channel.Wyloguj(inValue))
         End Sub
         
         Public Function Zaloguj(ByVal login As String, ByVal haslo As String) As String
@@ -25,7 +39,7 @@ Namespace SYROVEL.proxy
             inValue.Body = New SYROVEL.proxy.ZalogujRequestBody()
             inValue.Body.login = login
             inValue.Body.haslo = haslo
-            Dim retVal As SYROVEL.proxy.ZalogujResponse = MyBase.Channel.Zaloguj(inValue)
+            Dim retVal As SYROVEL.proxy.ZalogujResponse = BezKontekstu(Function() Channel.Zaloguj(inValue))
             Return retVal.Body.ZalogujResult
         End Function
         
@@ -33,7 +47,7 @@ Namespace SYROVEL.proxy
             Dim inValue As SYROVEL.proxy.GetStatusSesjiRequest = New SYROVEL.proxy.GetStatusSesjiRequest()
             inValue.Body = New SYROVEL.proxy.GetStatusSesjiRequestBody()
             inValue.Body.pSessionID = pSessionID
-            Dim retVal As SYROVEL.proxy.GetStatusSesjiResponse = MyBase.Channel.GetStatusSesji(inValue)
+            Dim retVal As SYROVEL.proxy.GetStatusSesjiResponse = BezKontekstu(Function() Channel.GetStatusSesji(inValue))
             Return retVal.Body.GetStatusSesjiResult
         End Function
     End Class
