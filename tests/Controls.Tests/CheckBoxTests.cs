@@ -136,12 +136,14 @@ namespace Controls.Tests
                 var moves = new List<bool>();
                 list.Switch += (s, forward) => moves.Add(forward);
 
+                Ui.Type(list, "a");
+                Assert.Equal("A", list.Value);
                 Ui.Type(list, "B");
                 Assert.Equal("B", list.Value);
                 Ui.Type(list, "C");
                 Assert.Equal("C", list.Value);
                 Assert.Equal(new[] { 2 }, Indices(list));
-                Assert.Equal(new[] { true, true }, moves);
+                Assert.Equal(new[] { true, true, true }, moves);
             }
         }
 

@@ -185,9 +185,10 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 			{ 
 				// Acts only when exactly one dictionary row has the typed key. SetDataSource must
 				// have been called first.
-				if (dictionary.Select(string.Format("{0}='{1}'", ValueMember, e.KeyChar.ToString())).Length == 1)
+				DataRow[] rows = dictionary.Select(string.Format("{0}='{1}'", ValueMember, e.KeyChar.ToString()));
+				if (rows.Length == 1)
 				{
-					SelectedValue = e.KeyChar.ToString();
+					SelectedValue = rows[0][ValueMember].ToString();
 					if (val.TrimEnd(NullChar).Length == MaxSelected)
 					{
 						foreach (int i in new System.Collections.ArrayList(CheckedIndices))
