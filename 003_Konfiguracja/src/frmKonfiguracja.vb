@@ -723,6 +723,11 @@ Public Class frmKonfiguracja
         ReadUsers()
     End Sub
 
+    Private Sub UżytkownicyToolStripMenuItem_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UżytkownicyToolStripMenuItem.VisibleChanged
+        ' Merged into the main window's menu, the item stands in that strip, which lays itself out again.
+        UżytkownicyToolStripMenuItem.GetCurrentParent()?.PerformLayout()
+    End Sub
+
     Private Sub ZamknijToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZamknijToolStripMenuItem.Click
         Me.Close()
     End Sub

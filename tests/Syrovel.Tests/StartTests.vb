@@ -169,6 +169,13 @@ Public Class StartTests
         Dim conf = Child(Of Konfiguracja.frmKonfiguracja)(s)
         Assert.True(conf.StartStatus)
         Assert.Equal("admin", Ui.Part(Of ToolStripStatusLabel)(conf, "TSUserName").Text)
+        ' Its users menu, merged into the main window's strip, is laid out there as soon as it shows.
+        Dim users = Ui.Part(Of ToolStripMenuItem)(conf, "UżytkownicyToolStripMenuItem")
+        Ui.Part(Of ToolStripMenuItem)(conf, "UżytkownicyToolStripMenuItem1").PerformClick()
+        Assert.Same(Ui.Part(Of MenuStrip)(s, "MenuStrip1"), users.GetCurrentParent())
+        Assert.Equal(ToolStripItemPlacement.Main, users.Placement)
+        Ui.Part(Of ToolStripMenuItem)(conf, "UstawieniaBazyDanychToolStripMenuItem").PerformClick()
+        Assert.Equal(ToolStripItemPlacement.None, users.Placement)
 
         Ui.Part(Of ToolStripMenuItem)(conf, "ZamknijToolStripMenuItem").PerformClick()
 
