@@ -84,6 +84,23 @@ Public Class RozwodyTests
         Assert.Single(Karty.Lista(katalog), nr)
     End Sub
 
+    <Fact>
+    Public Sub NoActNumberFormatChosen_IsSavedWithoutTheNumber_AndReopensWithBothGroupsShut()
+        Dim katalog = Karty.Katalog(0)
+        Dim karta = Nowa(katalog)
+        Ui.Part(Of RadioButton)(karta, "rd_poprzedni").Checked = False
+
+        Karty.Zapisz(karta)
+
+        Assert.Empty(_dialogs.Texts)
+        Dim row = Assert.Single(Karty.Wiersze("rozwody", _numery(0), "idusc, idaktm_rk, idaktm_nr, idaktm_busc"))
+        Assert.All(row.Values, Sub(v) Assert.Equal("", Convert.ToString(v)))
+        karta.Close()
+        Dim ponownie = Karty.Otworz(Of Global.SYROVEL.FrmRozwody)(katalog, _numery(0))
+        Assert.False(Ui.Part(Of Panel)(ponownie, "panel_stary").Enabled)
+        Assert.False(Ui.Part(Of Panel)(ponownie, "panel_nowy").Enabled)
+    End Sub
+
     ''' <summary>
     ''' Zapisz on a card changed from the valid entry: the one message box it shows, and no row.
     ''' </summary>

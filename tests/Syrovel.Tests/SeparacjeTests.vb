@@ -48,6 +48,18 @@ Public Class SeparacjeTests
     End Sub
 
     <Fact>
+    Public Sub NoActNumberFormatChosen_IsSavedWithoutTheNumber()
+        Dim karta = Nowa(Karty.Katalog(1))
+        Ui.Part(Of RadioButton)(karta, "rd_poprzedni").Checked = False
+
+        Karty.Zapisz(karta)
+
+        Assert.Empty(_dialogs.Texts)
+        Dim row = Assert.Single(Karty.Wiersze("separacje", _numery(0), "idusc, idaktm_rk, idaktm_nr, idaktm_busc"))
+        Assert.All(row.Values, Sub(v) Assert.Equal("", Convert.ToString(v)))
+    End Sub
+
+    <Fact>
     Public Sub StoredCard_EditedAndSavedAgain_IsUpdatedNotDuplicated()
         Dim katalog = Karty.Katalog(1)
         Dim karta = Nowa(katalog)

@@ -107,6 +107,8 @@ Partial Public Class FrmRozwody
         If Not _new_record Then
             Call laduj_dokument()
         End If
+        ' Only the chosen act-number format's fields open, new card or stored.
+        format_aktu(rd_nowy, rd_poprzedni, panel_nowy, panel_stary)
         ' This runs last so that the reference reflects the loaded or default values and the panel
         ' state matches the record mode.
         sygnatura_sprawy.Value = sygn()

@@ -89,8 +89,8 @@ Partial Public Class FrmRozwody
         End If
 
         ' The year of the marriage certificate number is read from rok_akt_usc when rd_poprzedni
-        ' is checked and from usc_n3 otherwise. The marriage year must not exceed the control in
-        ' use, and focus goes to that same control.
+        ' is checked and from usc_n3 when rd_nowy is; with neither, there is no number to check.
+        ' The marriage year must not exceed the control in use, and focus goes to that same control.
         If rd_poprzedni.Checked = True Then
             If data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year > rok_akt_usc.Value Then
                 blad = "rok zawarcia małżeństwa nie może być późniejszy niż rok numeru aktu małżeństwa."
@@ -98,7 +98,7 @@ Partial Public Class FrmRozwody
                 rok_akt_usc.Focus()
                 Return False
             End If
-        Else
+        ElseIf rd_nowy.Checked = True Then
             If data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year > usc_n3.Value Then
                 blad = "rok zawarcia małżeństwa nie może być późniejszy niż rok numeru aktu małżeństwa."
                 MessageBox.Show(blad, "Kontrola błędów", MessageBoxButtons.OK, MessageBoxIcon.Error)

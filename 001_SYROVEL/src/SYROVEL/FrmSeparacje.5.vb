@@ -80,6 +80,7 @@ Partial Public Class FrmSeparacje
 
         ' The card is loaded only after every list is filled, so its values find their items.
         If Not _new_record Then laduj_dokument()
+        format_aktu(rd_nowy, rd_poprzedni, panel_nowy, panel_stary)
         sygnatura_sprawy.Value = sygn()
     End Sub
 

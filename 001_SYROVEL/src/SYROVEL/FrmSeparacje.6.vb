@@ -69,7 +69,7 @@ Partial Class FrmSeparacje
                 Return (False)
             End If
 
-        Else
+        ElseIf rd_nowy.Checked = True Then
             If data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year > Me.usc_n3.Value Then
                 tresc = "rok zawarcia małżeństwa nie może być późniejszy niż rok numeru aktu małżeństwa."
                 MessageBox.Show(tresc, "Kontrola błędów", MessageBoxButtons.OK, MessageBoxIcon.Error)
