@@ -240,7 +240,8 @@ namespace FormatNumericUpDown
             {
                 int half = (this.invalidValuesMax - this.invalidValuesMin) / 2;
 
-                if (this.Value <= this.invalidValuesMin + half)
+                if ((this.Value <= this.invalidValuesMin + half && this.invalidValuesMin > this.Minimum)
+                    || this.invalidValuesMax >= this.Maximum)
                 {
                     this.Value = this.invalidValuesMin - 1;
                 }
@@ -262,7 +263,7 @@ namespace FormatNumericUpDown
             // 最大入力桁数を超えていたら制限する
             if (this.Text.Length >= this.maxLength)
             {
-                this.Text = this.Text.Substring(0, this.maxLength);
+                base.Text = this.Text.Substring(0, this.maxLength);
             }
 
             base.OnTextChanged(e);

@@ -1,4 +1,6 @@
 using System;
+using System.Linq;
+using System.Windows.Forms;
 using Xunit;
 
 namespace Controls.Tests
@@ -48,6 +50,16 @@ namespace Controls.Tests
 
                 Assert.Throws<ArgumentOutOfRangeException>(() => upDown.InvalidValuesMin = 9);
                 Assert.Throws<ArgumentOutOfRangeException>(() => upDown.IntegerPlaces = -1);
+
+                // A range that starts at Minimum or ends at Maximum has only one end to go to.
+                upDown.InvalidValuesMin = 0;
+                upDown.Value = 2;
+                Assert.Equal(9, upDown.Value);
+
+                upDown.InvalidValuesMax = 100;
+                upDown.InvalidValuesMin = 96;
+                upDown.Value = 99;
+                Assert.Equal(95, upDown.Value);
             }
         }
 
@@ -59,6 +71,12 @@ namespace Controls.Tests
             {
                 upDown.Text = "12345";
                 Assert.Equal("123", upDown.Text);
+
+                // Typed text is cut too when the value is shown zero-padded.
+                upDown.IntegerPlaces = 2;
+                var edit = upDown.Controls.OfType<TextBox>().Single();
+                edit.Text = "4567";
+                Assert.Equal("456", upDown.Text);
             }
         }
     }
