@@ -8,7 +8,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
     public class BufferedTableLayoutPanel : TableLayoutPanel
     {
         [Description("Podwójne buforowanie")]
-        [DefaultValue(true)]
+        [DefaultValue(false)]
         public bool DoubleBuffer { get { return DoubleBuffered; } set { this.DoubleBuffered = value; } }
     }
 }
