@@ -46,6 +46,10 @@ namespace Controls.Tests
                 Assert.Equal("5", month.Text);
                 Ui.Type(day, "32");
                 Assert.Equal("3", day.Text);
+
+                // Enter in a full box moves on and keeps what is there.
+                Ui.Type(day, "1\r");
+                Assert.Equal("31", day.Text);
             }
         }
 
@@ -87,6 +91,10 @@ namespace Controls.Tests
                 Assert.Null(calendar.Value);
                 Assert.Equal(string.Empty, Ui.Child<TextBox>(calendar, "tbDay").Text);
                 Assert.Equal(2, changes);
+
+                // A year before the drop-down's first date is kept as well.
+                calendar.Value = new DateTime(987, 6, 1);
+                Assert.Equal("0987", Ui.Child<TextBox>(calendar, "tbYear").Text);
             }
         }
 

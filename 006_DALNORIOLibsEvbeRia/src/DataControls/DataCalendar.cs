@@ -1,6 +1,7 @@
 using System;
 using System.ComponentModel;
 using System.Data;
+using System.Globalization;
 using System.Windows.Forms;
 
 namespace DALNORIO.Libs.EvbeRia.DataControls
@@ -200,7 +201,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 
             // A full box starts over. With month "12", typing 5 gives "5" rather than a rejected
             // "125".
-            if (tb.Text.Length == tb.MaxLength)
+            if (tb.Text.Length == tb.MaxLength && e.KeyChar >= '0' && e.KeyChar <= '9')
             {
                 tb.Text = string.Empty;
             }
@@ -210,7 +211,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
             string value = string.Format("{0}{1}", tb.Text, e.KeyChar.ToString());
 
             short temp;
-            if (short.TryParse(value, out temp))
+            if (short.TryParse(value, NumberStyles.None, CultureInfo.InvariantCulture, out temp))
             {
 
                 // Boxes are told apart by their designer names, so a renamed box rejects every
@@ -387,7 +388,8 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                         tbYear.Text = dateValue.Value.Year.ToString().PadLeft(4, '0');
                         tbMonth.Text = dateValue.Value.Month.ToString().PadLeft(2, '0');
                         tbDay.Text = dateValue.Value.Day.ToString().PadLeft(2, '0');
-                        dtpDropDown.Value = dateValue.Value;
+                        if (dateValue.Value >= dtpDropDown.MinDate && dateValue.Value <= dtpDropDown.MaxDate)
+                            dtpDropDown.Value = dateValue.Value;
                     }
                 }
             }
