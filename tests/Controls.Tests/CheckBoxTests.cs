@@ -92,6 +92,10 @@ namespace Controls.Tests
                 Assert.True(boxes[2].Checked);
                 group.Value = 0;
                 Assert.False(boxes[2].Checked);
+
+                boxes[2].Group = null;
+                group.Value = 3;
+                Assert.False(boxes[2].Checked);
             }
         }
     }

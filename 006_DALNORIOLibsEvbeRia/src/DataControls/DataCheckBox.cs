@@ -72,6 +72,10 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
             {
                 if (value == null)
                 {
+                    if (group != null)
+                    {
+                        group.Remove(this);
+                    }
                     group = value;
                 }
                 else
