@@ -2,6 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
+using System.Globalization;
+using System.Threading;
 using System.Windows.Forms;
 using DALNORIO.Libs.EvbeRia.DataControls;
 using Xunit;
@@ -159,6 +161,10 @@ namespace Controls.Tests
 
                 Ui.Type(box, "x");
                 Assert.Equal("12,5", box.Text);
+                Assert.Equal(12.5m, box.Value);
+
+                // The comma stays the decimal separator whatever the culture.
+                Thread.CurrentThread.CurrentCulture = new CultureInfo("en-US");
                 Assert.Equal(12.5m, box.Value);
             }
         }

@@ -1,6 +1,7 @@
 using System;
 using System.Windows.Forms;
 using System.ComponentModel;
+using System.Globalization;
 namespace DALNORIO.Libs.EvbeRia.DataControls
 {
     public class DataNumTextBox : DataPatternTextBox
@@ -47,7 +48,9 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                     decimal ret;
                     // When the text does not parse, the last successfully parsed number is
                     // returned instead.
-                    if( decimal.TryParse(this.TextValue, out ret)){this.lastValue = ret; return ret;}
+                    NumberFormatInfo nfi = (NumberFormatInfo)NumberFormatInfo.InvariantInfo.Clone();
+                    nfi.NumberDecimalSeparator = ",";
+                    if( decimal.TryParse(this.TextValue, NumberStyles.Number & ~NumberStyles.AllowThousands, nfi, out ret)){this.lastValue = ret; return ret;}
                     else{ return lastValue;}
                 }
             }
