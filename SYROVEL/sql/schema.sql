@@ -3,7 +3,7 @@
 -- Codes that the forms hold as strings (combo values, case reference parts) are varchar;
 -- flags and numbers that the code reads into Integer or compares with numbers are int.
 
--- Users (004_Logowanie frmLogowanie/frmZmianaHasla, 003_Konfiguracja frmKonfiguracja).
+-- Users (Logowanie frmLogowanie/frmZmianaHasla, Konfiguracja frmKonfiguracja).
 -- grupa: 0 = Operator, 1 = Administrator; konto_systemowe = 1 marks the account that cannot be
 -- deleted; wygasa = 1 makes the password expire 30 days after data_zmiany. haslo is compared as
 -- typed (plain text).
@@ -20,7 +20,7 @@ CREATE TABLE uzytkownicy (
 )
 GO
 
--- Courts and their departments (005_Sady frmSady; Court.cs also reads id_msc).
+-- Courts and their departments (Sady frmSady; Court.cs also reads id_msc).
 -- nr_woj is the 2-character TERYT voivodeship code (terc.woj); id_msc the SIMC symbol of the seat.
 CREATE TABLE sady (
     symbol varchar(10) NOT NULL,
