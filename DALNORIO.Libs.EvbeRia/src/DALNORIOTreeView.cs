@@ -43,31 +43,31 @@ namespace DALNORIO.Libs.EvbeRia
 			// Saves the Tag path of the selection, reloads, then follows the path again. If any
 			// level is missing, the selection is cleared.
 			TreeNode t = treeView.SelectedNode;
-			string[] tree = null;
+			string[] path = null;
 			if (t != null)
 			{
 				int l = t.Level;
-				// Indexed by level. A level-2 node gives tree[0]=root, tree[1]=parent,
-				// tree[2]=node.
-				tree = new String[t.Level + 1];
-				tree[l--] = t.Tag.ToString();
+				// Indexed by level. A level-2 node gives path[0]=root, path[1]=parent,
+				// path[2]=node.
+				path = new String[t.Level + 1];
+				path[l--] = t.Tag.ToString();
 				while (t.Parent != null)
 				{
 					t = t.Parent;
-					tree[l--] = t.Tag.ToString();
+					path[l--] = t.Tag.ToString();
 				}
 			}
 
 			Fill();
 
-			if (tree != null)
+			if (path != null)
 			{
-				t = FindChildByValue(treeView.Nodes, tree[0]);
-				for (int i = 1; i < tree.Length; i++)
+				t = FindChildByValue(treeView.Nodes, path[0]);
+				for (int i = 1; i < path.Length; i++)
 				{
 					if (t == null)
 						break;
-					t = FindChildByValue(t.Nodes, tree[i]);
+					t = FindChildByValue(t.Nodes, path[i]);
 				}
 				treeView.SelectedNode = t;
 			}
@@ -262,12 +262,11 @@ namespace DALNORIO.Libs.EvbeRia
 				}
 			}
 			treeView.EndUpdate();
-			TreeNodeCollection oTreeNodeCollection = treeView.Nodes;
-			if (oTreeNodeCollection.Count > 0)
+			if (treeView.Nodes.Count > 0)
 			{
 				// Selecting the first root after every rebuild raises AfterSelect, and with it
 				// TreeviewSelect.
-				this.treeView.SelectedNode = oTreeNodeCollection[0];
+				this.treeView.SelectedNode = treeView.Nodes[0];
 			}
 			if (this.TreeviewSearch != null)
 			{

@@ -153,8 +153,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                         // The cast to int truncates, so 2.9 gives 2.
                         if (value is decimal)
                         {
-                            decimal temp = (decimal) value;
-                            group.Value = (int) temp;
+                            group.Value = (int)(decimal)value;
                         }
                         else if (value is DBNull)
                         {
@@ -190,7 +189,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                 {
                     bool oldValue = Checked;
                     // Only 1 counts as checked; 0, 2 or -1 all uncheck.
-                    val = ((int?)value) == 1 ? true : false;
+                    val = (int?)value == 1;
                     if (val.HasValue)
                         Checked = val.Value;
                     else

@@ -131,7 +131,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
             int checkedCount = 0;
             this.CheckLock = true;
 
-            bool checkeState = dataCheckBox.Checked;
+            bool checkedState = dataCheckBox.Checked;
 
             // szukamy zaznaczonych
             foreach (DataCheckBox checkBox in this.checkBoxes)
@@ -157,11 +157,11 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                 // every other box is unticked and the new one stays.
                 if (checkBox != dataCheckBox && checkedCount > this.MaxChecked)
                 {
-                    // Both branches assign false: checkeState is true here, so !checkeState is
+                    // Both branches assign false: checkedState is true here, so !checkedState is
                     // false.
-                    if (checkeState)
+                    if (checkedState)
                     {
-                        checkBox.Checked = !checkeState;
+                        checkBox.Checked = !checkedState;
                     }
                     else
                     {
@@ -174,7 +174,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
             {
                 // Ticking writes the toggled box's group value into the bound box; unticking
                 // writes 0, so 0 acts as "nothing selected" in the column.
-                if (checkeState)
+                if (checkedState)
                 {
                     this.bindableCheckBox.Value = dataCheckBox.ValueForGroup;
                 }

@@ -216,8 +216,8 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
             this.Font = new Font("Courier New", 10f);
             this.Multiline = false;
             this.BorderStyle = BorderStyle.Fixed3D;
-            this.TextChanged += new EventHandler(DataRegexTextBox_TextChanged);
-            this.Validating += new CancelEventHandler(DataRegexTextBox_Validating);
+            this.TextChanged += new EventHandler(DataPatternTextBox_TextChanged);
+            this.Validating += new CancelEventHandler(DataPatternTextBox_Validating);
             this.KeyPress += new KeyPressEventHandler(DataPatternTextBox_KeyPress);
             this.KeyDown += new KeyEventHandler(DataPatternTextBox_KeyDown);
             this.Enter += new EventHandler(DataPatternTextBox_Enter);
@@ -318,7 +318,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                     // When the result would equal the null marker, no filtering happens and the
                     // default handling inserts the key. The marker can therefore be typed even if
                     // InputPattern rejects it: with NullVal "n", typing "n" into an empty box.
-                    if (this.NullVal == null || !this.AllowNull ||  proposedValue != this.NullVal.ToString())
+                    if (this.NullVal == null || !this.AllowNull ||  proposedValue != this.NullVal)
                     {
                         // Constructing the Regex throws for an invalid InputPattern. The catch
                         // below rethrows it out of the KeyPress handler.
@@ -361,7 +361,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
         /// </summary>
         /// <param name="sender">Obiekt zdarzenia.</param>
         /// <param name="e">Argumenty zdarzenia.</param>
-        void DataRegexTextBox_TextChanged(object sender, EventArgs e)
+        void DataPatternTextBox_TextChanged(object sender, EventArgs e)
         {            
             // ParseValue fills uncommitedText. The valid flag it returns gates keyboard switching
             // and the Validating cancel.
@@ -383,7 +383,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
         /// <param name="sender">Obiekt zdarzenia.</param>
         /// <param name="e">Argumenty zdarzenia.</param>
         /// <remarks>Anuluje walidację na kontrolce jeśli wprowadzana wartość nie pasuje do wzorca.</remarks>
-        void DataRegexTextBox_Validating(object sender, CancelEventArgs e)
+        void DataPatternTextBox_Validating(object sender, CancelEventArgs e)
         {
             // Cancels only while the control holds focus.
             if (!this.valid && this.ContainsFocus)

@@ -551,8 +551,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
                 // Text restarts the delay timer.
                 if (!char.IsControl(e.KeyChar))
                 {
-                    var text = tbSearchField.Text.Remove(this.tbSearchField.SelectionStart, this.tbSearchField.SelectionLength).Insert(this.tbSearchField.SelectionStart, e.KeyChar.ToString());
-                    this.tbSearchField.Text = text;
+                    this.tbSearchField.Text = tbSearchField.Text.Remove(this.tbSearchField.SelectionStart, this.tbSearchField.SelectionLength).Insert(this.tbSearchField.SelectionStart, e.KeyChar.ToString());
                     this.tbSearchField.Select(selectionStart + 1, 0);
                     e.Handled = true;
                 }

@@ -80,7 +80,7 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 					}
 					finally
 					{
-						setting = false; ;
+						setting = false;
 					}
 					OnPropertyChanged("Value");
 				}
@@ -163,7 +163,6 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 			NullChar = 'n';
 			MaxSelected = 1;
 			CheckOnClick = true;
-			MaxSelected = 1;
 			KeyPress += new KeyPressEventHandler(MultiCheckBox_KeyPress);
 			ItemCheck += new ItemCheckEventHandler(MultiCheckBox_ItemCheck);
 			this.KeyDown += new KeyEventHandler(MultiCheckBox_KeyDown);
