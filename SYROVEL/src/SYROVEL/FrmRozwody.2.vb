@@ -111,7 +111,6 @@ Public Module KartyWspolne
     Public Function L_PESEL_dataU_plec(ByVal PESEL As String, ByVal dataUr As Date, ByVal plec As String, ByVal kogo As String) As Boolean
         Dim valOK As Boolean = True
         Dim komunikat As String = ""
-        Dim PESEL_dataU As String = PESEL
         Dim dataU_rok As String = dataUr.Year.ToString
         Dim dataU_miesiac As String = dataUr.Month.ToString.PadLeft(2, "0"c)
         Dim dataU_dzien As String = dataUr.Day.ToString.PadLeft(2, "0"c)
@@ -121,12 +120,12 @@ Public Module KartyWspolne
 
         ' If the month digits are not numeric, the value stays 0. That never equals month+20 or
         ' month+80, so those centuries report a mismatch.
-        Integer.TryParse(PESEL_dataU.Substring(2, 2), l_PESEL_datau)
+        Integer.TryParse(PESEL.Substring(2, 2), l_PESEL_datau)
         Integer.TryParse(dataU_miesiac, miesiacInt)
         ' The month field carries the century: 1800s add 80, 1900s leave it as is, 2000s add 20.
         ' For a birth date of 2005-03-14 the number must start 05, 23, 14. For other centuries
         ' only the year and day digits are compared.
-        If PESEL_dataU.Substring(0, 2) <> dataU_rok.Substring(2, 2) OrElse (PESEL_dataU.Substring(2, 2) <> dataU_miesiac AndAlso dataU_rok.Substring(0, 2) = "19") OrElse (l_PESEL_datau <> miesiacInt + 20 AndAlso dataU_rok.Substring(0, 2) = "20") OrElse (l_PESEL_datau <> miesiacInt + 80 AndAlso dataU_rok.Substring(0, 2) = "18") OrElse PESEL_dataU.Substring(4, 2) <> dataU_dzien Then
+        If PESEL.Substring(0, 2) <> dataU_rok.Substring(2, 2) OrElse (PESEL.Substring(2, 2) <> dataU_miesiac AndAlso dataU_rok.Substring(0, 2) = "19") OrElse (l_PESEL_datau <> miesiacInt + 20 AndAlso dataU_rok.Substring(0, 2) = "20") OrElse (l_PESEL_datau <> miesiacInt + 80 AndAlso dataU_rok.Substring(0, 2) = "18") OrElse PESEL.Substring(4, 2) <> dataU_dzien Then
             niezg_datU = True
         End If
         If niezg_datU Then
@@ -136,7 +135,7 @@ Public Module KartyWspolne
         Dim niezg_pleci As Boolean
         ' The tenth digit must be odd when plec is "1" and even when plec is "2". Any other plec
         ' value skips this test.
-        If (plec = "1" AndAlso Not "13579".Contains(PESEL_dataU.Substring(9, 1))) OrElse (plec = "2" AndAlso Not "02468".Contains(PESEL_dataU.Substring(9, 1))) Then
+        If (plec = "1" AndAlso Not "13579".Contains(PESEL.Substring(9, 1))) OrElse (plec = "2" AndAlso Not "02468".Contains(PESEL.Substring(9, 1))) Then
             niezg_pleci = True
         End If
         ' When both the date and the sex disagree, this message replaces the date message, so only
@@ -417,8 +416,7 @@ End Module
 Partial Public Class FrmRozwody
     Private Sub FrmRozwody_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Raised on every close, whatever caused it.
-        Dim exitHandler As New exitHandler(False, 1)
-        RaiseEvent exitFormStatus(Me, exitHandler)
+        RaiseEvent exitFormStatus(Me, New exitHandler(False, 1))
     End Sub
 
 End Class

@@ -37,8 +37,7 @@ Partial Public Class FrmRozwody
 
         ' Status label 1 holds the court symbol and label 2 the department number, and both are
         ' used to look up the voivodeship name.
-        Dim wojewodztwo As String = skalar(_connectionString, "select nazwa_woj from vw_sady_wojewodztwa where symbol=@symbol and nr_wydz=@nr_wydz", New SqlParameter("@symbol", ToolStripStatusLabel1.Text), New SqlParameter("@nr_wydz", ToolStripStatusLabel2.Text))
-        nazwa_wojew.Value = wojewodztwo
+        nazwa_wojew.Value = skalar(_connectionString, "select nazwa_woj from vw_sady_wojewodztwa where symbol=@symbol and nr_wydz=@nr_wydz", New SqlParameter("@symbol", ToolStripStatusLabel1.Text), New SqlParameter("@nr_wydz", ToolStripStatusLabel2.Text))
 
         ' Both years default to the current year, and the case number starts empty.
         rok_sprawozd.Text = Now.Year.ToString
@@ -198,8 +197,7 @@ Partial Public Class FrmRozwody
                 If usc.Length > 0 Then
                     ' The voivodeship of the registry office is looked up from its code and
                     ' selected before the office itself.
-                    Dim wojewodztwo As String = skalar(_connectionString, "select nr_woj from usc_gs_usc where kodusc=@kodusc", New SqlParameter("@kodusc", usc))
-                    woj_usc.SelectedValue = wojewodztwo
+                    woj_usc.SelectedValue = skalar(_connectionString, "select nr_woj from usc_gs_usc where kodusc=@kodusc", New SqlParameter("@kodusc", usc))
                     miejsc_usc.SelectedValue = usc
                 End If
 
@@ -445,15 +443,15 @@ Partial Public Class FrmRozwody
     End Function
 
     Public Function sygn()
-        Dim sygnatura_sprawy As String = ""
+        Dim sygnatura As String = ""
         Dim nr As String
         Dim rok As String
         Try
-            nr = nr_sprawy.Text.ToString.PadLeft(4, "0"c)
+            nr = nr_sprawy.Text.PadLeft(4, "0"c)
             ' myRight throws when the year has fewer than two characters. The empty Catch then
             ' returns an empty reference, but the button and panel state below is still updated.
-            rok = myRight(rok_sprawy.Text.ToString, 2)
-            sygnatura_sprawy = CStr(nr_wydz_sadu.Text & ozn_wyd_sadu.SelectedValue & nr & rok)
+            rok = myRight(rok_sprawy.Text, 2)
+            sygnatura = nr_wydz_sadu.Text & ozn_wyd_sadu.SelectedValue & nr & rok
         Catch ex As Exception
 
         End Try
@@ -482,7 +480,7 @@ Partial Public Class FrmRozwody
             End If
         End If
 
-        Return sygnatura_sprawy
+        Return sygnatura
     End Function
     Function myLeft(ByVal str As String, ByVal length As Integer) As String
         ' Returns the whole string when it is shorter than length.

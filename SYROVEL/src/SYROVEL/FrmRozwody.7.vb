@@ -21,7 +21,7 @@ Partial Public Class FrmRozwody
     Public Function kontrola_ostrzezenia()
         Dim rowCounter As Integer
         Dim errString As String = ""
-        Dim Dzieci As Integer = 0
+        Dim lat_przed_zawarciem_m As Integer = 0
         rowCounter = 0
         Dim warnString As String = ""
 
@@ -47,14 +47,14 @@ Partial Public Class FrmRozwody
         End If
 
         If data_zaw_mal.Value <> Nothing And data_ur_m.Value <> Nothing And data_ur_k.Value <> Nothing Then
-            ' The value for data_ur_m is kept in Dzieci and compared with the one for data_ur_k
-            ' below; both are computed only when all three dates are set.
-            Dzieci = YearsBetween(data_zaw_mal.Value, data_ur_m.Value)
-            Dim lat_przed_zawarciem As Integer = YearsBetween(data_zaw_mal.Value, data_ur_k.Value)
+            ' The value for data_ur_m is kept in lat_przed_zawarciem_m and compared with the one for
+            ' data_ur_k below; both are computed only when all three dates are set.
+            lat_przed_zawarciem_m = YearsBetween(data_zaw_mal.Value, data_ur_m.Value)
+            Dim lat_przed_zawarciem_k As Integer = YearsBetween(data_zaw_mal.Value, data_ur_k.Value)
             ' Either side of 20 or under paired with the other over 34 (first clause) or over 55
             ' (second) warns, as does a gap of 40 or more: 19 and 35 warn, 30 and 69 warn, 30 and
             ' 69 minus one do not.
-            If (Dzieci < 20 And lat_przed_zawarciem > 34) Or (lat_przed_zawarciem < 20 And Dzieci > 55) Or Math.Abs(Dzieci - lat_przed_zawarciem) >= 40 Then
+            If (lat_przed_zawarciem_m < 20 And lat_przed_zawarciem_k > 34) Or (lat_przed_zawarciem_k < 20 And lat_przed_zawarciem_m > 55) Or Math.Abs(lat_przed_zawarciem_m - lat_przed_zawarciem_k) >= 40 Then
                 rowCounter = rowCounter + 1
                 errString = "duża różnica wiekowa pomiędzy małżonkami."
                 warnString += rowCounter.ToString.PadLeft(2, " ") & " " & errString & Environment.NewLine

@@ -277,7 +277,6 @@ Partial Public Class FrmSeparacje
         ' This also fires while the first choice is reloaded from the count handler, so the same
         ' count guard applies.
         If liczba_dzieci.Text.Length > 0 And liczba_dzieci.Value >= 0 Then
-            Dim dziecko As String
             Dim w_r1 As String
 
             Select Case liczba_dzieci.Value
@@ -294,8 +293,8 @@ Partial Public Class FrmSeparacje
 
                     ' SelectedValue is an Object and is read here as a string code. The numeric
                     ' cases below compare it as a number.
-                    dziecko = wladz_rodz1.SelectedValue
-                    Select Case dziecko
+                    w_r1 = wladz_rodz1.SelectedValue
+                    Select Case w_r1
                         Case 1, 2, 3
 
                             wladz_rodz2.DataSource = Nothing 'clear the datasource

@@ -21,8 +21,7 @@ Partial Public Class FrmSeparacje
 
     Private Sub FrmSeparacje_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Raised on every close; 2 marks the D-S1 card (FrmRozwody passes 1).
-        Dim exitHandler As New exitHandler(False, 2)
-        RaiseEvent exitFormStatus(Me, exitHandler)
+        RaiseEvent exitFormStatus(Me, New exitHandler(False, 2))
     End Sub
 
     ''' <summary>
@@ -239,9 +238,9 @@ Partial Public Class FrmSeparacje
     ''' case data locked and the rest editable.
     ''' </summary>
     Public Function sygn()
-        Dim sygnatura_sprawy As String = ""
+        Dim sygnatura As String = ""
         Try
-            sygnatura_sprawy = CStr(nr_wydz_sadu.Text & ozn_wyd_sadu.SelectedValue & nr_sprawy.Text.PadLeft(4, "0"c) & rok_sprawy.Text.Substring(rok_sprawy.Text.Length - 2, 2))
+            sygnatura = nr_wydz_sadu.Text & ozn_wyd_sadu.SelectedValue & nr_sprawy.Text.PadLeft(4, "0"c) & rok_sprawy.Text.Substring(rok_sprawy.Text.Length - 2, 2)
         Catch ex As Exception
         End Try
         If _new_record Then
@@ -255,7 +254,7 @@ Partial Public Class FrmSeparacje
             Panel_InformacjaODzieciach.Enabled = True
             If data_zaw_mal.Value = Nothing Then panel_usc.Enabled = False
         End If
-        Return sygnatura_sprawy
+        Return sygnatura
     End Function
     Private Sub ozn_wyd_sadu_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ozn_wyd_sadu.SelectedIndexChanged
         sygn1.Value = nr_wydz_sadu.Text & ozn_wyd_sadu.SelectedValue

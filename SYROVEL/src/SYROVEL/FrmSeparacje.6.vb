@@ -36,10 +36,8 @@ Partial Class FrmSeparacje
         Dim PESEL_poprawny As Boolean
         Dim L_poprawny As Boolean
 
-        Dim data_sep As Date
-
         ' Any ruling dated before this day is rejected further down.
-        Dim data_podziału_kraju As New Date(1999, 12, 16)
+        Dim minData As New Date(1999, 12, 16)
 
         ' And does not short-circuit, so CDate runs even when the field is empty. Only the Nothing
         ' test on the left keeps the branch from matching.
@@ -378,7 +376,7 @@ Partial Class FrmSeparacje
             data_wniesienia_pow.Focus()
             Return (False)
 
-        ElseIf data_wydania_wyroku.Value <> Nothing And CDate(data_wydania_wyroku.Value) < data_podziału_kraju Then
+        ElseIf data_wydania_wyroku.Value <> Nothing And CDate(data_wydania_wyroku.Value) < minData Then
             tresc = "data orzeczenia/zniesienia separacji nie może być wcześniejsza niż 1999.12.16 ani późniejsza niż rok sprawozdawczy."
             MessageBox.Show(tresc, "Kontrola błędów", MessageBoxButtons.OK, MessageBoxIcon.Error)
             data_wydania_wyroku.Focus()
@@ -397,7 +395,6 @@ Partial Class FrmSeparacje
             Return (False)
 
         ElseIf pesel_m.Text.Length > 0 And data_ur_m.Value <> Nothing Then
-            PESEL_poprawny = True
             PESEL_poprawny = ValPESEL(pesel_m.Text, "meżczyzny")
 
             ' No message is shown in this method when a PESEL check fails; the caller only gets
@@ -418,7 +415,6 @@ Partial Class FrmSeparacje
         ' The woman's PESEL follows the same rule as the man's: it is checked only when both the
         ' PESEL text and her birth date are filled in.
         If pesel_k.Text.Length > 0 And data_ur_k.Value <> Nothing Then
-            PESEL_poprawny = True
             PESEL_poprawny = ValPESEL(pesel_k.Text, "kobiety")
 
             If PESEL_poprawny = False Then

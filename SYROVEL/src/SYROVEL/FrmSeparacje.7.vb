@@ -8,47 +8,47 @@ Partial Public Class FrmSeparacje
     ''' once. Returns False when at least one warning was shown and True when none.
     ''' </summary>
     Public Function kontrola_ostrzezenia()
-        Dim l_bledow As String = ""
+        Dim tresc As String = ""
         Dim bledy As Integer = 0
-        Dim lata As Integer = 0
-        Dim roznica_wiek As Integer = 0
+        Dim lat_przed_zawarciem_m As Integer = 0
+        Dim lat_przed_zawarciem_k As Integer = 0
         Dim tab As String = ""
 
         ' Warns only when the gap exceeds 6 years. With report year 2020, case year 2013 warns and
         ' 2014 does not.
         If rok_sprawy.Value < (rok_sprawozd.Value - 6) Then
             bledy = bledy + 1
-            l_bledow = "rok sprawy jest wcześniejszy niż rok sprawozdawczy o więcej niż 6 lat."
+            tresc = "rok sprawy jest wcześniejszy niż rok sprawozdawczy o więcej niż 6 lat."
             ' Pads the counter to two characters so entries 1 to 99 line up in the message box.
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         If data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year = rok_sprawozd.Value Then
             bledy = bledy + 1
-            l_bledow = "rok zawarcia małżeństwa jest równy rokowi sprawozdawczemu."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "rok zawarcia małżeństwa jest równy rokowi sprawozdawczemu."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         ' Zero is accepted. Otherwise the range 10 to 3000 is inclusive, so 5 and 3001 warn while
         ' 10 and 3000 pass.
         If ali.Value <> 0 And (ali.Value < 10 Or ali.Value > 3000) Then
             bledy = bledy + 1
-            l_bledow = "wysokość alimentów powinna być równa 0 lub zawierać się w przedziale 10-3000 zł."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "wysokość alimentów powinna być równa 0 lub zawierać się w przedziale 10-3000 zł."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         ' Runs only when all three dates are set, because both values are measured from the
         ' marriage date.
         If data_zaw_mal.Value <> Nothing And data_ur_m.Value <> Nothing And data_ur_k.Value <> Nothing Then
-            lata = YearsBetween(CDate(data_zaw_mal.Value), CDate(data_ur_m.Value))
-            roznica_wiek = YearsBetween(CDate(data_zaw_mal.Value), CDate(data_ur_k.Value))
+            lat_przed_zawarciem_m = YearsBetween(CDate(data_zaw_mal.Value), CDate(data_ur_m.Value))
+            lat_przed_zawarciem_k = YearsBetween(CDate(data_zaw_mal.Value), CDate(data_ur_k.Value))
             ' The first two tests are not mirror images. The data_ur_m value under 20 pairs with
             ' the data_ur_k value over 34, and the data_ur_k value under 20 pairs with the
             ' data_ur_m value over 55. Any gap of 40 or more warns, e.g. 25 and 65.
-            If (lata < 20 And roznica_wiek > 34) Or (roznica_wiek < 20 And lata > 55) Or (Math.Abs(lata - roznica_wiek) >= 40) Then
+            If (lat_przed_zawarciem_m < 20 And lat_przed_zawarciem_k > 34) Or (lat_przed_zawarciem_k < 20 And lat_przed_zawarciem_m > 55) Or (Math.Abs(lat_przed_zawarciem_m - lat_przed_zawarciem_k) >= 40) Then
                 bledy = bledy + 1
-                l_bledow = "duża różnica wiekowa pomiędzy małżonkami."
-                tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+                tresc = "duża różnica wiekowa pomiędzy małżonkami."
+                tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
             End If
         End If
 
@@ -56,46 +56,46 @@ Partial Public Class FrmSeparacje
         ' later.
         If data_ur_m.Value <> Nothing And wyksz_m.SelectedValue = "5" And CDate(data_ur_m.Value).Year >= 1980 And CDate(data_ur_m.Value).Year >= 1986 Then
             bledy = bledy + 1
-            l_bledow = "wykształcenie nie pasuje do daty urodzenia."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "wykształcenie nie pasuje do daty urodzenia."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         If data_ur_k.Value <> Nothing And wyksz_k.SelectedValue = "5" And CDate(data_ur_k.Value).Year >= 1980 And CDate(data_ur_k.Value).Year >= 1986 Then
             bledy = bledy + 1
-            l_bledow = "wykształcenie nie pasuje do daty urodzenia."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "wykształcenie nie pasuje do daty urodzenia."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         ' Plaintiff code "1" is checked against the _m fields and "2" against the _k fields. The
         ' same pairing is used in the checks below.
         If (pow.SelectedValue = "1" And obyw_m.SelectedValue = "999") Or (pow.SelectedValue = "2" And obyw_k.SelectedValue = "999") Then
             bledy = bledy + 1
-            l_bledow = "osoba będąca powodem nie może mieć nieustalonego obywatelstwa"
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "osoba będąca powodem nie może mieć nieustalonego obywatelstwa"
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         If pow.SelectedValue = "1" And wyksz_m.SelectedValue = "N" Then
             bledy = bledy + 1
-            l_bledow = "jeśli osobą wnoszącą powództwo jest mężczyzna, wykształcenie mężczyzny nie może być nieustalone."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "jeśli osobą wnoszącą powództwo jest mężczyzna, wykształcenie mężczyzny nie może być nieustalone."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         If pow.SelectedValue = "2" And wyksz_k.SelectedValue = "N" Then
             bledy = bledy + 1
-            l_bledow = "jeśli osobą wnoszącą powództwo jest kobieta, wykształcenie kobiety nie może być nieustalone."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "jeśli osobą wnoszącą powództwo jest kobieta, wykształcenie kobiety nie może być nieustalone."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         If pow.SelectedValue = "1" And status_m.SelectedValue = "N" Then
             bledy = bledy + 1
-            l_bledow = "jeśli osobą wnoszącą powództwo jest mężczyzna, status na rynku pracy mężczyzny nie może być nieustalony."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "jeśli osobą wnoszącą powództwo jest mężczyzna, status na rynku pracy mężczyzny nie może być nieustalony."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         If pow.SelectedValue = "2" And status_k.SelectedValue = "N" Then
             bledy = bledy + 1
-            l_bledow = "jeśli osobą wnoszącą powództwo jest kobieta, status na rynku pracy kobiety nie może być nieustalony."
-            tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+            tresc = "jeśli osobą wnoszącą powództwo jest kobieta, status na rynku pracy kobiety nie może być nieustalony."
+            tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
         ' A judgment dated before the filing gives a negative span and also warns. Filed on day 1
@@ -104,8 +104,8 @@ Partial Public Class FrmSeparacje
             Dim span = CDate(data_wydania_wyroku.Value).Subtract(CDate(data_wniesienia_pow.Value))
             If span.TotalDays < 21 Then
                 bledy = bledy + 1
-                l_bledow = "różnica pomiędzy datą orzeczenia separacji a datą wniesienia powództwa powinna wynosić nie mniej niż 21 dni."
-                tab = tab & bledy.ToString.PadLeft(2, CChar(" ")) + " " + l_bledow + Environment.NewLine
+                tresc = "różnica pomiędzy datą orzeczenia separacji a datą wniesienia powództwa powinna wynosić nie mniej niż 21 dni."
+                tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
             End If
         End If
 
@@ -188,7 +188,7 @@ Partial Public Class FrmSeparacje
 
     Private Sub usc_nx_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles usc_n1.KeyPress, usc_n4.KeyPress, usc_n3.KeyPress
         ' Key code 8 is Backspace. Only '0' to '9' (codes 48 to 57) get through.
-        If (Asc(e.KeyChar) <> 8) Then
+        If (Asc(e.KeyChar) <> Keys.Back) Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
                 e.Handled = True
             End If
@@ -200,7 +200,7 @@ Partial Public Class FrmSeparacje
         ' Pads to six digits, so "42" becomes "000042". An empty usc_n4 becomes "000000" and then
         ' counts as filled below.
         If send.Name = "usc_n4" Then
-            usc_n4.Value = usc_n4.Value.ToString.PadLeft(6, CChar("0"))
+            usc_n4.Value = usc_n4.Value.ToString.PadLeft(6, "0"c)
         End If
 
         ' usc_n2 is not length-checked. The joined number looks like "1234567/x/1234/000042". An
@@ -213,7 +213,7 @@ Partial Public Class FrmSeparacje
     End Sub
 
     Private Sub s2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles s2.KeyPress
-        If (Asc(e.KeyChar) <> 8) Then
+        If (Asc(e.KeyChar) <> Keys.Back) Then
             If (Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57) Then
                 e.Handled = True
             End If
