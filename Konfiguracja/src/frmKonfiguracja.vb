@@ -25,11 +25,10 @@ Public Class frmKonfiguracja
         End Set
     End Property
     Private Sub frmKonfiguracja_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        Dim exxx As New exitHandler(True)
-        RaiseEvent exitFormStatus(Me, exxx)
+        RaiseEvent exitFormStatus(Me, New exitHandler(True))
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKonfiguracja_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         UżytkownicyToolStripMenuItem.Visible = False
         tGrupa.Items.Clear()
         tGrupa.Items.Add("Operator")
@@ -145,8 +144,8 @@ Public Class frmKonfiguracja
     End Sub
 
     Private Sub bOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bOK.Click
-        Dim service As String = ""
-        service = DataGridView1.Rows(0).Cells(0).Value
+        Dim identyfikator As String = ""
+        identyfikator = DataGridView1.Rows(0).Cells(0).Value
 
         Dim czyWygasa As Integer
         If ChkWygasa.Checked Then
@@ -210,7 +209,7 @@ Public Class frmKonfiguracja
         Dim con As New SqlConnection(_connectionString)
         Dim com As New SqlCommand
         Dim dr As SqlDataReader
-        Dim service As String
+        Dim identyfikator As String
         Dim passwdsql As String
         Dim group As Integer
         Dim nazwa As String
@@ -227,7 +226,7 @@ Public Class frmKonfiguracja
             con.Open()
             dr = com.ExecuteReader()
             If dr.HasRows Then
-                service = ""
+                identyfikator = ""
                 passwdsql = ""
                 group = 0
                 nazwa = ""
@@ -235,7 +234,7 @@ Public Class frmKonfiguracja
                 groupString = ""
                 czyWygasa = 0
                 While dr.Read()
-                    service = dr("identyfikator").ToString
+                    identyfikator = dr("identyfikator").ToString
                     passwdsql = dr("haslo").ToString
                     group = dr("grupa")
                     Select Case group
@@ -248,7 +247,7 @@ Public Class frmKonfiguracja
                     nazwa = dr("nazwa").ToString
                     systemKonto = dr("konto_systemowe")
                     czyWygasa = dr("wygasa")
-                    DataGridView1.Rows.Add(service, passwdsql, groupString, nazwa, systemKonto, group, czyWygasa)
+                    DataGridView1.Rows.Add(identyfikator, passwdsql, groupString, nazwa, systemKonto, group, czyWygasa)
                 End While
             End If
             dr.Close()
@@ -533,9 +532,7 @@ Public Class frmKonfiguracja
     End Sub
 
     Private Sub zakladki_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles zakladki.Click
-        Dim tab_index As Integer = 0
-        tab_index = zakladki.SelectedIndex
-        Select Case tab_index
+        Select Case zakladki.SelectedIndex
             Case 0
                 UżytkownicyToolStripMenuItem.Visible = False
             Case 1
@@ -767,8 +764,7 @@ Public Class frmKonfiguracja
     End Sub
 
     Private Sub BtSaveSend_Click(sender As System.Object, e As System.EventArgs) Handles BtSaveSend.Click
-        Dim date_send As Date = Now
-        saveToFile_sender(date_send)
+        saveToFile_sender(Now)
     End Sub
 
     Public Sub saveToFile_sender(dat As Date)
@@ -789,19 +785,19 @@ Public Class frmKonfiguracja
         xmlUsername = xmlDoc.CreateElement("username")
         xmlUsername.InnerText = TSUserName.Text
 
-        Dim xmlDocCS As XmlNode
-        xmlDocCS = xmlDoc.CreateElement("login")
-        xmlDocCS.InnerText = TxtSendID.Text
+        Dim xmlLogin As XmlNode
+        xmlLogin = xmlDoc.CreateElement("login")
+        xmlLogin.InnerText = TxtSendID.Text
 
-        Dim xmlDocHA As XmlNode
-        xmlDocHA = xmlDoc.CreateElement("hash")
-        xmlDocHA.InnerText = TxtSendPass1.Text
+        Dim xmlHash As XmlNode
+        xmlHash = xmlDoc.CreateElement("hash")
+        xmlHash.InnerText = TxtSendPass1.Text
 
         xmlRoot.AppendChild(xmlDate)
         xmlRoot.AppendChild(xmlUsername)
 
-        xmlRoot.AppendChild(xmlDocCS)
-        xmlRoot.AppendChild(xmlDocHA)
+        xmlRoot.AppendChild(xmlLogin)
+        xmlRoot.AppendChild(xmlHash)
         xmlDoc.Save(Application.StartupPath + "\web_conf.xml")
 
         LblDataZmiany.Text = dat

@@ -3,7 +3,7 @@ Public Class oknoLogowanie
 
     Public Event ParamLoginReader As ReaderHandler
 
-    Dim WithEvents b As frmLogowanie
+    Dim WithEvents frmLogEvent As frmLogowanie
     Dim fs As New frmLogowanie
     Dim _formMain As Object
     Dim _connectionString As String
@@ -77,7 +77,7 @@ Public Class oknoLogowanie
     End Property
 
     Public Sub run(ByVal x As Integer, ByVal y As Integer)
-        AddHandler fs.ParamReader, AddressOf b_ParamReader
+        AddHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         fs.StartPosition = FormStartPosition.Manual
         fs.Left = x
         fs.Top = y
@@ -88,7 +88,7 @@ Public Class oknoLogowanie
     End Sub
 
     Public Sub run(ByVal par As Integer)
-        AddHandler fs.ParamReader, AddressOf b_ParamReader
+        AddHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         Select Case par
             Case 0
                 fs.StartPosition = FormStartPosition.Manual
@@ -104,7 +104,7 @@ Public Class oknoLogowanie
     End Sub
 
     Public Sub run()
-        AddHandler fs.ParamReader, AddressOf b_ParamReader
+        AddHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         fs.ConnectionString = _connectionString
         fs.MdiParent = _formMain
         fs.Show()
@@ -120,7 +120,7 @@ Public Class oknoLogowanie
     End Sub
 
 
-    Private Sub b_ParamReader(ByVal sender As Object, ByVal e As ReaderEventHandler) Handles b.ParamReader
+    Private Sub frmLogEvent_ParamReader(ByVal sender As Object, ByVal e As ReaderEventHandler) Handles frmLogEvent.ParamReader
         przekazZmienne()
         RaiseEvent ParamLoginReader(Me, New ReaderEventHandler(AddressOf e.GetReader))
     End Sub

@@ -21,9 +21,7 @@ Public Class frmSady
     ''' event with status False.
     ''' </summary>
     Private Sub frmSady_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        Dim ex As New exitHandler(False)
-
-        RaiseEvent exitFormStatus(Me, ex)
+        RaiseEvent exitFormStatus(Me, New exitHandler(False))
     End Sub
     Public Sub ReadCourt()
         ' Lets pending window messages run before the query blocks the UI thread.
@@ -87,7 +85,7 @@ Public Class frmSady
     End Sub
 
     Public Sub wybierz()
-        Dim nr_woj As String = ""
+        Dim ozn_wydz As String = ""
         Dim nr_wydz As String = ""
         Dim symbol As String = ""
 
@@ -96,9 +94,8 @@ Public Class frmSady
         symbol = Me.DataGridView1.SelectedRows(0).Cells("k_symbol").Value
         nr_wydz = Me.DataGridView1.SelectedRows(0).Cells("k_nr_wydz").Value
         ' The fourth value passed on is the division mark column.
-        nr_woj = Me.DataGridView1.SelectedRows(0).Cells("k_ozn_wydz").Value
-        Dim ex As New exitHandler(True, symbol, nr_wydz, nr_woj)
-        RaiseEvent exitFormStatus(Me, ex)
+        ozn_wydz = Me.DataGridView1.SelectedRows(0).Cells("k_ozn_wydz").Value
+        RaiseEvent exitFormStatus(Me, New exitHandler(True, symbol, nr_wydz, ozn_wydz))
         Me.Close()
     End Sub
 End Class

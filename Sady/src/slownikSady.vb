@@ -79,7 +79,6 @@ Public Class slownikSady
     ''' True event and the closing False event pass through.
     ''' </summary>
     Private Sub slownikSady_exitFormStatus(ByVal sender As Object, ByVal e As exitHandler)
-        Dim ex As New exitHandler(e.GetExitStatus, e.GetCourtSymbol, e.GetCourtNumber, e.GetCourtWydz)
-        RaiseEvent exitFormStatus(Me, ex)
+        RaiseEvent exitFormStatus(Me, New exitHandler(e.GetExitStatus, e.GetCourtSymbol, e.GetCourtNumber, e.GetCourtWydz))
     End Sub
 End Class

@@ -4,12 +4,12 @@ Imports System.IO
 Imports DALNORIO.Libs.EvbeRia
 Namespace SYROVEL
 Public Class start
-    Dim qs As String = ""
+    Dim _connectionString As String = ""
     Private WithEvents frmLogEvent As Logowanie.oknoLogowanie
     Private WithEvents frmConfEvent As Konfiguracja.oknoKonfiguracja
 
     ''' <summary>
-    ''' Kept as a field so bb_SSS can read UserName, GroupName and GroupID after login.
+    ''' Kept as a field so login_SSS can read UserName, GroupName and GroupID after login.
     ''' </summary>
     Private frmLogowanie As New Logowanie.oknoLogowanie
     ''' <summary>
@@ -53,7 +53,7 @@ Public Class start
         ' Modal, so the rest of Load waits until this window closes.
         FrmInfo.ShowDialog()
 
-        ' conf.xml is checked again at 417; both paths must stay the same file.
+        ' conf.xml is checked again below, before the login window is shown.
         Dim plikKonfiguracji As String = Application.StartupPath & "\conf.xml"
 
 
@@ -62,17 +62,17 @@ Public Class start
             Dim xmlDoc As New XmlDocument
 
             xmlDoc.Load(plikKonfiguracji)
-            ' qs stays empty when conf.xml is absent. A conf.xml without a dbConnection element
-            ' makes Item(0) return Nothing, so Load throws here.
-            qs = xmlDoc.GetElementsByTagName("dbConnection").Item(0).InnerText
+            ' _connectionString stays empty when conf.xml is absent. A conf.xml without a
+            ' dbConnection element makes Item(0) return Nothing, so Load throws here.
+            _connectionString = xmlDoc.GetElementsByTagName("dbConnection").Item(0).InnerText
 
             xmlDoc = Nothing
         End If
 
         MenuSprawdzPolaczenie.Enabled = False
-        Dim plik2 As String = Application.StartupPath & "\web_conf.xml"
+        Dim plikWysylki As String = Application.StartupPath & "\web_conf.xml"
 
-        If System.IO.File.Exists(plik2) Then
+        If System.IO.File.Exists(plikWysylki) Then
             MenuSprawdzPolaczenie.Enabled = True
         End If
 
@@ -95,11 +95,10 @@ Public Class start
 
         End If
 
-        Dim plikKonfiguracji2 As String = Application.StartupPath & "\conf.xml"
 
         ' Without conf.xml the login window is never shown. Only the configuration window and Exit
         ' are reachable.
-        If Not System.IO.File.Exists(plikKonfiguracji2) Then
+        If Not System.IO.File.Exists(plikKonfiguracji) Then
 
             MessageBox.Show("Plik konfiguracji nie istnieje", "Komunikat",
              MessageBoxButtons.OK, MessageBoxIcon.Stop)
@@ -112,15 +111,15 @@ Public Class start
             WyjścieToolStripMenuItem.Enabled = True
             Dim confForm As New Konfiguracja.oknoKonfiguracja
 
-            confForm.ConnectionString = qs
+            confForm.ConnectionString = _connectionString
             confForm.FormMain = Me
             confForm.StartStatus = False
             confForm.run(20, 20)
 
         Else
-            ' Attach the handler before run so the login result reaches bb_SSS.
-            AddHandler frmLogowanie.ParamLoginReader, AddressOf bb_SSS
-            frmLogowanie.ConnectionString = qs
+            ' Attach the handler before run so the login result reaches login_SSS.
+            AddHandler frmLogowanie.ParamLoginReader, AddressOf login_SSS
+            frmLogowanie.ConnectionString = _connectionString
             frmLogowanie.FormMain = Me
             frmLogowanie.run(100, 100)
         End If
@@ -132,7 +131,7 @@ Public Class start
     ''' Group 1 is the only group that gets Settings and Court choice. Documents are enabled only
     ''' once the court flag is 1.
     ''' </summary>
-    Private Sub bb_SSS(ByVal sender As Object, e As Logowanie.ReaderEventHandler)
+    Private Sub login_SSS(ByVal sender As Object, e As Logowanie.ReaderEventHandler)
         TSUser.Text = frmLogowanie.UserName
         TSGroup.Text = frmLogowanie.GroupName
         usergroupNumber.Text = frmLogowanie.GroupID
@@ -152,7 +151,7 @@ Public Class start
                     Dim xForm As New Sady.slownikSady
                     AddHandler xForm.exitFormStatus, AddressOf court_SSS
                     xForm.UserName = TSUser.Text
-                    xForm.ConnectionString = qs
+                    xForm.ConnectionString = _connectionString
                     xForm.FormMain = Me
                     xForm.run(20, 20)
                 Else
@@ -196,7 +195,7 @@ Public Class start
         Dim xForm As New Konfiguracja.oknoKonfiguracja
         AddHandler xForm.exitFormStatus, AddressOf conf_SSS
         xForm.UserName = TSUser.Text
-        xForm.ConnectionString = qs
+        xForm.ConnectionString = _connectionString
         xForm.FormMain = Me
         xForm.StartStatus = True
         xForm.run(20, 20)
@@ -218,7 +217,7 @@ Public Class start
         Dim xForm As New Sady.slownikSady
         AddHandler xForm.exitFormStatus, AddressOf court_SSS
         xForm.UserName = TSUser.Text
-        xForm.ConnectionString = qs
+        xForm.ConnectionString = _connectionString
         xForm.FormMain = Me
         xForm.run(20, 20)
     End Sub
@@ -261,7 +260,7 @@ Public Class start
     ''' Overwrites court.xml on each call. XmlDocument.Save writes in the windows-1250 encoding
     ''' named in the declaration.
     ''' </summary>
-    Sub zapisz_wybor_sadu(ByVal p1 As String, ByVal p2 As String, ByVal p3 As String)
+    Sub zapisz_wybor_sadu(ByVal symbol As String, ByVal numerWydzialu As String, ByVal oznaczenieWydzialu As String)
 
         Dim Node1 As XmlNode
         Dim Node2 As XmlNode
@@ -277,11 +276,11 @@ Public Class start
         Dim RootNode As XmlElement = xmlDox.CreateElement("CourtConfiguration")
         objXMLRoot.AppendChild(RootNode)
         Node1 = xmlDox.CreateElement("CourtSignature")
-        Node1.InnerText = p1
+        Node1.InnerText = symbol
         Node2 = xmlDox.CreateElement("CourtDepartmentNumber")
-        Node2.InnerText = p2
+        Node2.InnerText = numerWydzialu
         Node3 = xmlDox.CreateElement("CourtDepartmentDescription")
-        Node3.InnerText = p3
+        Node3.InnerText = oznaczenieWydzialu
 
 
         Dim username As XmlNode = xmlDox.CreateElement("username")
@@ -313,13 +312,13 @@ Public Class start
     ''' message.
     ''' </summary>
     Private Sub MenuSprawdzPolaczenie_Click(sender As Object, e As EventArgs) Handles MenuSprawdzPolaczenie.Click
-        Dim plik2 As String = Application.StartupPath & "\web_conf.xml"
-        If System.IO.File.Exists(plik2) Then
+        Dim plikWysylki As String = Application.StartupPath & "\web_conf.xml"
+        If System.IO.File.Exists(plikWysylki) Then
             Try
                 Dim xmlDoc As New XmlDocument
                 Dim dd, u, n, h As String
 
-                xmlDoc.Load(plik2)
+                xmlDoc.Load(plikWysylki)
                 dd = xmlDoc.GetElementsByTagName("date").Item(0).InnerText
                 u = xmlDoc.GetElementsByTagName("username").Item(0).InnerText
                 n = xmlDoc.GetElementsByTagName("login").Item(0).InnerText
@@ -343,7 +342,7 @@ Public Class start
     Private Sub MenuObslugaDokumentow_Click(sender As Object, e As EventArgs) Handles MenuObslugaDokumentow.Click
         Dim xForm As New FrmKatalogAktow
 
-        xForm.ConnectionString = qs
+        xForm.ConnectionString = _connectionString
         xForm.FormMain = Me
 
         xForm.ToolStripStatusLabel1.Text = LblSymbol.Text
