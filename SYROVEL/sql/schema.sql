@@ -103,7 +103,7 @@ CREATE TABLE usc_gs_usc (
 )
 GO
 
--- D-R1 divorce cards: the columns FrmRozwody.3.vb laduj_dokument reads.
+-- D-R1 divorce cards: the columns FrmRozwody.Dokument.vb laduj_dokument reads.
 CREATE TABLE rozwody (
     siedzs varchar(10) NOT NULL,
     nr_wydz varchar(10) NOT NULL,

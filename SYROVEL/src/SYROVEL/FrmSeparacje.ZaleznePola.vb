@@ -493,7 +493,7 @@ Partial Public Class FrmSeparacje
     End Sub
 
     ' The woman's source of income, the addresses and the registry office work as on the D-R1 card
-    ' (FrmRozwody.4.vb), through the shared KartyWspolne.
+    ' (FrmRozwody.ZaleznePola.vb), through the shared KartyWspolne.
     Private Sub status_k_SelectedIndexChanged(sender As Object, e As EventArgs) Handles status_k.SelectedIndexChanged
         zrodlo_wg_statusu(_connectionString, status_k, zrodlo_k)
     End Sub
