@@ -228,7 +228,7 @@ namespace DivorceAndSeparationInputForm
             dgv.Visible = false;
 
             Hashtable columnNames;
-            string[] visibleVolumns;
+            string[] visibleColumns;
             string[] tableKeyToView;
             string[] wrapColumns;
             // Only the editable Divorce and Separation grids get a delete button. The Send grids
@@ -240,27 +240,27 @@ namespace DivorceAndSeparationInputForm
             {
                 case CaseTypeWithSend.Divorce:
                     columnNames = MarriageBreakdownTable.ColumnHeaders;
-                    visibleVolumns = MarriageBreakdownTable.VisibleColumns;
+                    visibleColumns = MarriageBreakdownTable.VisibleColumns;
                     tableKeyToView = ReportTable.TableKeyToView;
                     wrapColumns = new string[] { };
                     allowDelete = true;
                     break;
                 case CaseTypeWithSend.Separation:
                     columnNames = MarriageBreakdownTable.ColumnHeaders;
-                    visibleVolumns = MarriageBreakdownTable.VisibleColumns;
+                    visibleColumns = MarriageBreakdownTable.VisibleColumns;
                     tableKeyToView = ReportTable.TableKeyToView;
                     wrapColumns = new string[] { };
                     allowDelete = true;
                     break;
                 case CaseTypeWithSend.DivorceSend:
                     columnNames = MarriageBreakdownSendTable.ColumnHeaders;
-                    visibleVolumns = MarriageBreakdownSendTable.VisibleColumns;
+                    visibleColumns = MarriageBreakdownSendTable.VisibleColumns;
                     tableKeyToView = ReportTable.TableKeyToView;
                     wrapColumns = MarriageBreakdownSendTable.WrapColumns;
                     break;
                 case CaseTypeWithSend.SeparationSend:
                     columnNames = MarriageBreakdownSendTable.ColumnHeaders;
-                    visibleVolumns = MarriageBreakdownSendTable.VisibleColumns;
+                    visibleColumns = MarriageBreakdownSendTable.VisibleColumns;
                     tableKeyToView = ReportTable.TableKeyToView;
                     wrapColumns = MarriageBreakdownSendTable.WrapColumns;
                     break;
@@ -292,7 +292,7 @@ namespace DivorceAndSeparationInputForm
                 column.Name = entry.Key.ToString();
                 column.DataPropertyName = entry.Key.ToString();
                 column.HeaderText = entry.Value.ToString();
-                // Every data column starts hidden. Only the names in visibleVolumns are shown
+                // Every data column starts hidden. Only the names in visibleColumns are shown
                 // below, in that order.
                 column.Visible = false;
 
@@ -331,7 +331,7 @@ namespace DivorceAndSeparationInputForm
             }
 
             // Ustal poprawny DisplayIndex dla pozostałych widocznych kolumn z danymi
-            foreach (string name in visibleVolumns)
+            foreach (string name in visibleColumns)
             {
                 // Each visible column name must match a key in columnNames or tableKeyToView, or
                 // the indexer throws.

@@ -64,7 +64,7 @@ namespace DivorceAndSeparationInputForm
 			// Only digits and Backspace (char 8) get through, which keeps the year and number text
 			// convertible. Text pasted into the field does not raise KeyPress and is not filtered
 			// here.
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		/// <summary>
@@ -72,7 +72,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void divMarriageActYear_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		/// <summary>
@@ -80,7 +80,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void sepMarriageActNumber_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		/// <summary>
@@ -106,7 +106,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void sepMarriageActYear_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		/// <summary>
@@ -153,7 +153,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void divCaseNumber_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		/// <summary>
@@ -161,7 +161,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void divCaseYear_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 		
 		/// <summary>
@@ -179,7 +179,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void sepCaseNumber_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		/// <summary>
@@ -197,7 +197,7 @@ namespace DivorceAndSeparationInputForm
 		/// </summary>
 		private void sepCaseYear_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
 		{
-			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)8));
+			e.Handled = (!Char.IsNumber(e.KeyChar) && !(e.KeyChar == (char)Keys.Back));
 		}
 
 		public enum CaseType {Divorce, Separation};

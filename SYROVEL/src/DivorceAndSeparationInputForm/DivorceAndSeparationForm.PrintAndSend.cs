@@ -33,20 +33,20 @@ namespace DivorceAndSeparationInputForm
 
 			// The grid, case type and report header are chosen from whichever report grid is
 			// visible; if neither is visible nothing is printed.
-			DataGridView obj;
+			DataGridView grid;
 			CaseType caseType;
 			ReportTable reportTable;
 			
 
 			if (divorceSendDGV.Visible)
 			{
-				obj = divorceSendDGV;
+				grid = divorceSendDGV;
 				caseType = CaseType.Divorce;
 				reportTable = divorceSendReport;
 			}
 			else if (separationSendDGV.Visible)
 			{
-				obj = separationSendDGV;
+				grid = separationSendDGV;
 				caseType = CaseType.Separation;
 				reportTable = separationSendReport;
 			}
@@ -65,7 +65,7 @@ namespace DivorceAndSeparationInputForm
 			// The drawer is kept in the grid's Tag between PrintPage calls. A null Tag marks the
 			// first page, on which the header is built and the column layout computed; every exit
 			// that ends the job resets Tag to null so the next print starts over.
-			DataGridViewDrawer gridViewDrawer = obj.Tag as DataGridViewDrawer;
+			DataGridViewDrawer gridViewDrawer = grid.Tag as DataGridViewDrawer;
 
 			if (gridViewDrawer == null)
 			{
@@ -195,7 +195,7 @@ namespace DivorceAndSeparationInputForm
 					// The first four columns get the minimum width and the fifth takes the
 					// remaining width after four columns and four gaps. The constructor signals a
 					// layout that cannot fit by throwing ArgumentOutOfRangeException.
-					gridViewDrawer = new DataGridViewDrawer(obj, MarriageBreakdownSendTable.VisibleColumns, e.MarginBounds.Width,
+					gridViewDrawer = new DataGridViewDrawer(grid, MarriageBreakdownSendTable.VisibleColumns, e.MarginBounds.Width,
 						new[] { minColWidth, minColWidth, minColWidth, minColWidth, e.MarginBounds.Width
 							- 4 * minColWidth
 							- 4 * spaceBetweenColumns },
@@ -215,11 +215,10 @@ namespace DivorceAndSeparationInputForm
 
 				// Storing the drawer here is what makes later PrintPage calls continue from where
 				// this page stopped.
-				obj.Tag = gridViewDrawer;
+				grid.Tag = gridViewDrawer;
 			}
 
 			// Drukowanie
-			DataGridViewDrawer gridDrawer = gridViewDrawer;
 			// drawed receives the number of rows placed on this page; zero on a continuation page
 			// means no row can ever fit.
 			int drawed;
@@ -227,7 +226,7 @@ namespace DivorceAndSeparationInputForm
 			try
 			{
 				// Ustalenie, czy zawartość zmieści się w obszarze rysowania
-				gridDrawer.DrawNextPage(e.Graphics, descFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top
+				gridViewDrawer.DrawNextPage(e.Graphics, descFont, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top
 					+ (int)textSize.Height, e.MarginBounds.Height - (int)textSize.Height - offset, out drawed);
 			}
 			catch (ArgumentOutOfRangeException)
@@ -239,14 +238,14 @@ namespace DivorceAndSeparationInputForm
 				{
 					// Zawartość za duża na stronę
 					e.Cancel = true;
-					obj.Tag = null;
+					grid.Tag = null;
 					MessageBox.Show(OVERSIZE_PAPER);
 
 					return;
 				}
 
 				// Przygotowanie nowej strony
-				gridDrawer.InitTextDrawing();
+				gridViewDrawer.InitTextDrawing();
 
 				drawed = 0;
 			}
@@ -257,7 +256,7 @@ namespace DivorceAndSeparationInputForm
 			{
 				// Zawartość za duża na stronę
 				e.Cancel = true;
-				obj.Tag = null;
+				grid.Tag = null;
 				MessageBox.Show(OVERSIZE_PAPER);
 
 				return;
@@ -265,9 +264,9 @@ namespace DivorceAndSeparationInputForm
 
 			// HasMorePages drives the PrintDocument loop; Tag is cleared only when every row has
 			// been drawn.
-			if (gridDrawer.NoMoreRowsToDraw)
+			if (gridViewDrawer.NoMoreRowsToDraw)
 			{
-				obj.Tag = null;
+				grid.Tag = null;
 				e.HasMorePages = false;
 			}
 			else

@@ -223,7 +223,7 @@ namespace DivorceAndSeparationInputForm
 		 * Struktura przechowująca informacje o dacie urodzenia małoletnich dzieci 
 		 * 
 		 */
-		private DateTimePicker[] __sepChildrenDateOfBirthsMap
+		private DateTimePicker[] SepChildrenDateOfBirthPickers
 		{
 			get
 			{
@@ -245,7 +245,7 @@ namespace DivorceAndSeparationInputForm
 		{
 			get 
 			{				
-				DateTimePicker[] map = __sepChildrenDateOfBirthsMap;
+				DateTimePicker[] map = SepChildrenDateOfBirthPickers;
 				Object[] result = new Object[map.Length];
 				for (int i=0; i<map.Length; i++)
 				{
@@ -259,12 +259,12 @@ namespace DivorceAndSeparationInputForm
 			set 
 			{
 				// The value must hold exactly 8 entries, one per date picker in
-				// __sepChildrenDateOfBirthsMap order. A null or DBNull entry disables its picker,
+				// SepChildrenDateOfBirthPickers order. A null or DBNull entry disables its picker,
 				// and the getter then returns DBNull for it again.
 				if (value == null || value.Length != 8)
 					throw new ArgumentException();
 
-				DateTimePicker[] map = __sepChildrenDateOfBirthsMap;
+				DateTimePicker[] map = SepChildrenDateOfBirthPickers;
 				for (int i=0; i<map.Length; i++)
 				{
 					if (value[i] == null || value[i].Equals(DBNull.Value))

@@ -29,7 +29,7 @@ namespace DivorceAndSeparationInputForm
             divReportingYear.Text = DateTime.Now.Year.ToString();
             // Integer division maps months to quarters: January–March give 1, April–June give 2,
             // and December gives (12-1)/3+1 = 4.
-            divReportingQuarter.Value = (decimal)((DateTime.Now.Month - 1) / 3 + 1);
+            divReportingQuarter.Value = (DateTime.Now.Month - 1) / 3 + 1;
 
             DivRegistrationVoivodship = registrationVoivodshipCode.ToString();
 
@@ -79,11 +79,11 @@ namespace DivorceAndSeparationInputForm
 
             divActionKind.Items.AddRange(((Classes.LocalDictionary)dictionaries["powodztwo"]).Elements);
 
-            Classes.LocalDictionary tempBearer = (Classes.LocalDictionary)dbDictionaries["przyczynaRozstania"];
-            Classes.LocalDictionary.DictionaryElement[] allDictionaryElements = tempBearer.Elements;
+            Classes.LocalDictionary breakdownReasonDictionary = (Classes.LocalDictionary)dbDictionaries["przyczynaRozstania"];
+            Classes.LocalDictionary.DictionaryElement[] allDictionaryElements = breakdownReasonDictionary.Elements;
             // The first breakdown reason must not use elements with code 'N'. The second and third
             // reasons accept the full list.
-            divMarriageBreakdownReason1.Items.AddRange(tempBearer.GetElementsWithoutCharCodes(new char[] { 'N' }));
+            divMarriageBreakdownReason1.Items.AddRange(breakdownReasonDictionary.GetElementsWithoutCharCodes(new char[] { 'N' }));
             divMarriageBreakdownReason2.Items.AddRange(allDictionaryElements);
             divMarriageBreakdownReason3.Items.AddRange(allDictionaryElements);
 
@@ -107,8 +107,7 @@ namespace DivorceAndSeparationInputForm
             divApartmentJudgment.Items.AddRange(((Classes.LocalDictionary)dbDictionaries["orzeczenieOMieszkaniu"]).Elements);
 
             // The Tag links the common-apartment choice to the apartment-judgment combo it
-            // controls. The repeated assignment changes nothing.
-            divCommonApartment.Tag = divApartmentJudgment;
+            // controls.
             divCommonApartment.Tag = divApartmentJudgment;
 
             divManEducation.Items.AddRange(((Classes.LocalDictionary)dbDictionaries["edukacja"]).Elements);
@@ -160,7 +159,7 @@ namespace DivorceAndSeparationInputForm
         private void ClearDivorceData()
         {
             divReportingYear.Text = DateTime.Now.Year.ToString();
-            divReportingQuarter.Value = (decimal)((DateTime.Now.Month - 1) / 3 + 1);
+            divReportingQuarter.Value = (DateTime.Now.Month - 1) / 3 + 1;
             // All four pickers are reset to the current date and time in one chained assignment.
             divJudgmentPassingDate.Value = divJudgmentValidationDate.Value = divActionLodgingDate.Value = divMarriageContractingDate.Value = DateTime.Now;
             // Setting Checked to true and then false makes sure a CheckedChanged handler runs even
@@ -215,7 +214,7 @@ namespace DivorceAndSeparationInputForm
 
 
             sepReportingYear.Text = DateTime.Now.Year.ToString();
-            sepReportingQuarter.Value = (decimal)((DateTime.Now.Month - 1) / 3 + 1);
+            sepReportingQuarter.Value = (DateTime.Now.Month - 1) / 3 + 1;
 
             SepRegistrationVoivodship = registrationVoivodshipCode.ToString();
 
@@ -254,9 +253,9 @@ namespace DivorceAndSeparationInputForm
 
             sepDefendantConsent.Items.AddRange(((Classes.LocalDictionary)dictionaries["zgodaPozwanego"]).Elements);
 
-            Classes.LocalDictionary tempBearer = (Classes.LocalDictionary)dbDictionaries["przyczynaRozstania"];
-            Classes.LocalDictionary.DictionaryElement[] allDictionaryElements = tempBearer.Elements;
-            sepMarriageBreakdownReason1.Items.AddRange(tempBearer.GetElementsWithoutCharCodes(new char[] { 'N' }));
+            Classes.LocalDictionary breakdownReasonDictionary = (Classes.LocalDictionary)dbDictionaries["przyczynaRozstania"];
+            Classes.LocalDictionary.DictionaryElement[] allDictionaryElements = breakdownReasonDictionary.Elements;
+            sepMarriageBreakdownReason1.Items.AddRange(breakdownReasonDictionary.GetElementsWithoutCharCodes(new char[] { 'N' }));
             sepMarriageBreakdownReason2.Items.AddRange(allDictionaryElements);
             sepMarriageBreakdownReason3.Items.AddRange(allDictionaryElements);
 
@@ -274,7 +273,6 @@ namespace DivorceAndSeparationInputForm
 
             sepApartmentJudgment.Items.AddRange(((Classes.LocalDictionary)dbDictionaries["orzeczenieOMieszkaniu"]).Elements);
 
-            sepCommonApartment.Tag = sepApartmentJudgment;
             sepCommonApartment.Tag = sepApartmentJudgment;
 
             sepManEducation.Items.AddRange(((Classes.LocalDictionary)dbDictionaries["edukacja"]).Elements);
@@ -320,7 +318,7 @@ namespace DivorceAndSeparationInputForm
         private void ClearSeparationData()
         {
             sepReportingYear.Text = DateTime.Now.Year.ToString();
-            sepReportingQuarter.Value = (decimal)((DateTime.Now.Month - 1) / 3 + 1);
+            sepReportingQuarter.Value = (DateTime.Now.Month - 1) / 3 + 1;
             ClearComboBox(sepCaseType);
             sepJudgmentPassingDate.Value = sepActionLodgingDate.Value = sepMarriageContractingDate.Value = DateTime.Now;
             // Setting Checked to true and then false forces the change handler to run, the same

@@ -300,11 +300,11 @@ namespace DivorceAndSeparationInputForm.Classes
                 return;
             }
 
-            float tempX = (float)startX;
+            float tempX = startX;
             for (int i = 0; i < columnsToDraw.Length; i++)
             {
                 graphics.DrawString(dgv.Columns[columnsToDraw[i]].HeaderText, font, brush,
-                                    new RectangleF(new PointF(tempX, (float)startY), headerBounds[i]));
+                                    new RectangleF(new PointF(tempX, startY), headerBounds[i]));
                 tempX += columnWidths[i] + columnsMargin;
             }
 
@@ -348,7 +348,7 @@ namespace DivorceAndSeparationInputForm.Classes
                     return;
                 }
 
-                tempX = (float)startX;
+                tempX = startX;
                 for (int i = 0; i < columnsToDraw.Length; i++)
                 {
                     graphics.DrawString(row.Cells[columnsToDraw[i]].Value as String, font, brush,

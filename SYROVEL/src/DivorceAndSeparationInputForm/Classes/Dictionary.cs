@@ -24,7 +24,7 @@ namespace DivorceAndSeparationInputForm.Classes
             {
                 // A trial format with two arguments checks the pattern; a null or invalid pattern
                 // keeps the "{1}" default.
-                string testString = String.Format(displayFormat, String.Empty, String.Empty);
+                String.Format(displayFormat, String.Empty, String.Empty);
                 this.displayFormat = displayFormat;
             }
             catch (ArgumentNullException)

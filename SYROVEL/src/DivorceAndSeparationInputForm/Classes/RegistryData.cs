@@ -126,8 +126,7 @@ namespace DivorceAndSeparationInputForm.Classes
 				// with login "u" and password "p" it gives "Dsn=Cases;Uid=u;Pwd=p".
 				if(loginAndPwd != null)
 				{
-					string s = ret;
-					ret = s + ";Uid=" + loginAndPwd.Login + ";Pwd=" + loginAndPwd.Password;
+					ret = ret + ";Uid=" + loginAndPwd.Login + ";Pwd=" + loginAndPwd.Password;
 				}
 
 				return ret;
