@@ -197,7 +197,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     Private Sub usc_nx_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles usc_n1.KeyPress, usc_n4.KeyPress, usc_n3.KeyPress
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = True
             End If
@@ -219,7 +219,7 @@ Partial Public Class FrmRozwody
     End Sub
 
     Private Sub s2_KeyPress(sender As Object, e As KeyPressEventArgs) Handles s2.KeyPress
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
                 e.Handled = True
             End If
