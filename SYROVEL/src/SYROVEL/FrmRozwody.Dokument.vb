@@ -358,6 +358,8 @@ Partial Public Class FrmRozwody
         Catch ex As Exception
             ' On error the form keeps whatever fields were filled before the failure.
             MessageBox.Show(ex.Message, "Błąd podczas ładowania danych", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cn.Close()
         End Try
 
     End Sub
@@ -417,6 +419,8 @@ Partial Public Class FrmRozwody
             cn.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            cn.Close()
         End Try
         Return x
     End Function
@@ -438,6 +442,8 @@ Partial Public Class FrmRozwody
             cn.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            cn.Close()
         End Try
         Return x
     End Function
@@ -526,7 +532,6 @@ Partial Public Class FrmRozwody
             Exit Sub
         End If
 
-        ToolStripButton1.Enabled = True
         ' The case year may not be later than the reporting year. Entry stops and the cursor
         ' returns to the case year.
         If rok_sprawy.Value > rok_sprawozd.Value Then
@@ -535,6 +540,7 @@ Partial Public Class FrmRozwody
             rok_sprawy.Focus()
             Exit Sub
         End If
+        ToolStripButton1.Enabled = True
 
         ' Unlocking the detail panels and locking the case-data panel fixes the reference for the
         ' rest of the entry.
