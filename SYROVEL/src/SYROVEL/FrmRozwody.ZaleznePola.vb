@@ -271,6 +271,12 @@ Partial Public Class FrmRozwody
 
                     ' A missing selection compares equal to "" in Visual Basic string comparison.
                     Select Case CStr(wladz_rodz1.SelectedValue)
+                        Case ""
+                            wladz_rodz2.DataSource = Nothing
+                            wladz_rodz2.Items.Clear()
+                            wladz_rodz2.Enabled = False
+                            laduj_do_combo(_connectionString, "select kod_nume, nazwa from usc_kody where grupa=901 and kod_nume in ('0')", wladz_rodz2, False)
+                            wladz_rodz2.SelectedValue = "0"
                         ' These numeric cases compare the string as a number. For example, "3"
                         ' matches Case 1, 2, 3.
                         Case 1, 2, 3
