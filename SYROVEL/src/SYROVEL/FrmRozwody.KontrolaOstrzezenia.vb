@@ -61,13 +61,13 @@ Partial Public Class FrmRozwody
             End If
         End If
 
-        If data_ur_m.Value <> Nothing And wyksz_m.SelectedValue = "5" And CDate(data_ur_m.Value).Year >= 1980 And CDate(data_ur_m.Value).Year >= 1986 Then
+        If data_ur_m.Value <> Nothing And wyksz_m.SelectedValue = "5" And CDate(data_ur_m.Value).Year >= 1980 And CDate(data_ur_m.Value).Year < 1986 Then
             rowCounter = rowCounter + 1
             errString = "wykształcenie nie pasuje do daty urodzenia."
             warnString += rowCounter.ToString.PadLeft(2, " ") & " " & errString & Environment.NewLine
         End If
 
-        If data_ur_k.Value <> Nothing And wyksz_k.SelectedValue = "5" And CDate(data_ur_k.Value).Year >= 1980 And CDate(data_ur_k.Value).Year >= 1986 Then
+        If data_ur_k.Value <> Nothing And wyksz_k.SelectedValue = "5" And CDate(data_ur_k.Value).Year >= 1980 And CDate(data_ur_k.Value).Year < 1986 Then
             rowCounter = rowCounter + 1
             errString = "wykształcenie nie pasuje do daty urodzenia."
             warnString += rowCounter.ToString.PadLeft(2, " ") & " " & errString & Environment.NewLine
@@ -309,8 +309,12 @@ Partial Public Class FrmRozwody
             Try
                 If Not (Directory.Exists(Application.StartupPath & "\XMLFiles")) Then Directory.CreateDirectory(Application.StartupPath & "\XMLFiles")
                 ' The number is 1 to 99999 padded to six digits, for example 42 gives
-                ' form_000042.xml; a repeated number replaces the earlier file.
-                xmlDoc.Save(Application.StartupPath & "\XMLFiles\form_" & GetRandom(1, 100000).ToString.PadLeft(6, "0") & ".xml")
+                ' form_000042.xml; a number whose file already exists is drawn again.
+                Dim plik As String
+                Do
+                    plik = Application.StartupPath & "\XMLFiles\form_" & GetRandom(1, 100000).ToString.PadLeft(6, "0") & ".xml"
+                Loop While File.Exists(plik)
+                xmlDoc.Save(plik)
             Catch ex As Exception
 
             End Try
