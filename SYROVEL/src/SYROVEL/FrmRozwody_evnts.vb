@@ -111,7 +111,7 @@ Partial Public Class FrmRozwody
         If data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year > rok_sprawozd.Value Then
             blad = "rok zawarcia małżeństwa nie może być późniejszy niż rok sprawozdawczy."
             MessageBox.Show(blad, "Kontrola błędów", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            rok_sprawy.Focus()
+            rok_sprawozd.Focus()
             Return False
         End If
 
