@@ -79,7 +79,7 @@ Partial Class FrmSeparacje
         If data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year > rok_sprawozd.Value Then
             tresc = "rok zawarcia małżeństwa nie może być późniejszy niż rok sprawozdawczy."
             MessageBox.Show(tresc, "Kontrola błędów", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            rok_sprawy.Focus()
+            rok_sprawozd.Focus()
             Return (False)
 
         ElseIf data_zaw_mal.Value <> Nothing And CDate(data_zaw_mal.Value).Year < 1900 Then
