@@ -187,7 +187,8 @@ Public Class start
     End Sub
 
     Private Sub UstawieniaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MenuUstawienie.Click
-        ' Disabled while the configuration window is open; conf_SSS enables all three again.
+        ' Disabled while the configuration window is open; conf_SSS enables them again, Dokument
+        ' only once a court is chosen.
         MenuUstawienie.Enabled = False
         MenuWyborSadu.Enabled = False
         MenuDokument.Enabled = False
@@ -205,7 +206,7 @@ Public Class start
 
         MenuUstawienie.Enabled = True
         MenuWyborSadu.Enabled = True
-        MenuDokument.Enabled = True
+        MenuDokument.Enabled = (CDbl(ifCourtChoose.Text) = 1)
     End Sub
 
     Private Sub MenuWyborSadu_Click(sender As Object, e As EventArgs) Handles MenuWyborSadu.Click
@@ -365,22 +366,30 @@ Public Class start
         Catch ex As Exception
             komunikat = ex.Message
             MessageBox.Show(komunikat, "Komunikacja z serwerem GUS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            client.Abort()
             Exit Sub
         End Try
 
+        Try
+            Dim statusSesji As Integer = client.GetStatusSesji(identyfikatorSesji)
 
-        Dim statusSesji As Integer = client.GetStatusSesji(identyfikatorSesji)
+            ' Only status 1 counts as a successful login. Wyloguj is called only in that case.
+            If statusSesji <> 1 Then
+                komunikat = "Błąd logowania do serwisu GUS. "
+                MessageBox.Show(komunikat, "Komunikacja z serwerem GUS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Else
+                client.Wyloguj(identyfikatorSesji)
+                komunikat = "Test połączenia z GUS zakończony sukcesem."
+                MessageBox.Show(komunikat, "Komunikacja z serwerem GUS", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-        ' Only status 1 counts as a successful login. Wyloguj is called only in that case.
-        If statusSesji <> 1 Then
-            komunikat = "Błąd logowania do serwisu GUS. "
-            MessageBox.Show(komunikat, "Komunikacja z serwerem GUS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        Else
-            client.Wyloguj(identyfikatorSesji)
-            komunikat = "Test połączenia z GUS zakończony sukcesem."
-            MessageBox.Show(komunikat, "Komunikacja z serwerem GUS", MessageBoxButtons.OK, MessageBoxIcon.Information)
-
-        End If
+            End If
+        Finally
+            If client.State = CommunicationState.Faulted Then
+                client.Abort()
+            Else
+                client.Close()
+            End If
+        End Try
 
     End Sub
 
