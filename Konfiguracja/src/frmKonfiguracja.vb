@@ -305,6 +305,7 @@ Public Class frmKonfiguracja
             status = True
         Catch ex As Exception
             If Connection.State = ConnectionState.Open Then Connection.Close()
+            MessageBox.Show(ex.Message, "Usunięcie użytkownika")
             status = False
         End Try
         Return status
