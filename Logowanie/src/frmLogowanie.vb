@@ -182,6 +182,8 @@ Public Class frmLogowanie
                 End If
 
             Else
+                dr.Close()
+                conn.Close()
                 _error = True
                 _zalogowany = False
                 MessageBox.Show("Nieprawidłowy identyfikator lub hasło.", "Błąd logowania", MessageBoxButtons.OK, MessageBoxIcon.Error)
