@@ -21,7 +21,7 @@ Public Class slownikSady
     End Property
     Private WithEvents sady_event As frmSady
     ''' <summary>
-    ''' One form per instance, and every run overload shows this same object.
+    ''' One form at a time per instance, and every run overload shows it; a closed form is replaced on the next run.
     ''' </summary>
     Private fs As New frmSady
     Private _formMain
@@ -34,6 +34,8 @@ Public Class slownikSady
         End Set
     End Property
     Public Sub run(ByVal x As Integer, ByVal y As Integer)
+        If fs.IsDisposed Then fs = New frmSady
+        RemoveHandler fs.exitFormStatus, AddressOf slownikSady_exitFormStatus
         AddHandler fs.exitFormStatus, AddressOf slownikSady_exitFormStatus
         fs.StartPosition = FormStartPosition.Manual
         ' With an MDI parent, x and y are relative to its client area.
@@ -49,6 +51,8 @@ Public Class slownikSady
 
     Public Sub run(ByVal par As Integer)
 
+        If fs.IsDisposed Then fs = New frmSady
+        RemoveHandler fs.exitFormStatus, AddressOf slownikSady_exitFormStatus
         AddHandler fs.exitFormStatus, AddressOf slownikSady_exitFormStatus
 
         ' Any other value keeps the designer's Manual position.
@@ -67,6 +71,8 @@ Public Class slownikSady
     End Sub
     Public Sub run()
 
+        If fs.IsDisposed Then fs = New frmSady
+        RemoveHandler fs.exitFormStatus, AddressOf slownikSady_exitFormStatus
         AddHandler fs.exitFormStatus, AddressOf slownikSady_exitFormStatus
 
         fs.ConnectionString = _connectionString
