@@ -377,6 +377,8 @@ Public Module KartyWspolne
             cn.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            cn.Close()
         End Try
         Return x
     End Function

@@ -188,6 +188,8 @@ Partial Public Class FrmSeparacje
             cn.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Błąd podczas ładowania danych", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -277,12 +279,12 @@ Partial Public Class FrmSeparacje
             MessageBox.Show("Akt o takim numerze istnieje już w bazie", "Nowy dokument", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        ToolStripButton1.Enabled = True
         If rok_sprawy.Value > rok_sprawozd.Value Then
             MessageBox.Show("rok sprawozdawczy nie może być wcześniejszy niż rok sprawy.", "Kontrola błędów", MessageBoxButtons.OK, MessageBoxIcon.Error)
             rok_sprawy.Focus()
             Exit Sub
         End If
+        ToolStripButton1.Enabled = True
         Panel_DaneSprawy.Enabled = False
         Panel_InformacjaORozwodzie.Enabled = True
         Panel_InformacjaOOsobach.Enabled = True
