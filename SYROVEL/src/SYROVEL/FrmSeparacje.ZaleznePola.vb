@@ -291,10 +291,18 @@ Partial Public Class FrmSeparacje
 
                 Case 2
 
-                    ' SelectedValue is an Object and is read here as a string code. The numeric
-                    ' cases below compare it as a number.
+                    ' SelectedValue is an Object and is read here as a string code. The empty case
+                    ' comes first; the numeric cases below compare it as a number.
                     w_r1 = wladz_rodz1.SelectedValue
                     Select Case w_r1
+                        Case ""
+
+                            wladz_rodz2.DataSource = Nothing 'clear the datasource
+                            wladz_rodz2.Items.Clear() 'clear the value
+                            wladz_rodz2.Enabled = False
+                            laduj_do_combo(_connectionString, "select kod_nume, nazwa from usc_kody where grupa=901 and kod_nume in ('0')", wladz_rodz2, False)
+                            wladz_rodz2.SelectedValue = "0"
+
                         Case 1, 2, 3
 
                             wladz_rodz2.DataSource = Nothing 'clear the datasource
