@@ -52,15 +52,14 @@ Partial Public Class FrmSeparacje
             End If
         End If
 
-        ' Given the two year tests, this warns for education code "5" with a birth year of 1986 or
-        ' later.
-        If data_ur_m.Value <> Nothing And wyksz_m.SelectedValue = "5" And CDate(data_ur_m.Value).Year >= 1980 And CDate(data_ur_m.Value).Year >= 1986 Then
+        ' Education code "5" with a birth year from 1980 to 1985 is warned of.
+        If data_ur_m.Value <> Nothing And wyksz_m.SelectedValue = "5" And CDate(data_ur_m.Value).Year >= 1980 And CDate(data_ur_m.Value).Year < 1986 Then
             bledy = bledy + 1
             tresc = "wykształcenie nie pasuje do daty urodzenia."
             tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
         End If
 
-        If data_ur_k.Value <> Nothing And wyksz_k.SelectedValue = "5" And CDate(data_ur_k.Value).Year >= 1980 And CDate(data_ur_k.Value).Year >= 1986 Then
+        If data_ur_k.Value <> Nothing And wyksz_k.SelectedValue = "5" And CDate(data_ur_k.Value).Year >= 1980 And CDate(data_ur_k.Value).Year < 1986 Then
             bledy = bledy + 1
             tresc = "wykształcenie nie pasuje do daty urodzenia."
             tab = tab & bledy.ToString.PadLeft(2, " "c) + " " + tresc + Environment.NewLine
