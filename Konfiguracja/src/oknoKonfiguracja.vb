@@ -39,6 +39,8 @@ Public Class oknoKonfiguracja
         End Set
     End Property
     Public Sub run(ByVal x As Integer, ByVal y As Integer)
+        If fs.IsDisposed Then fs = New frmKonfiguracja
+        RemoveHandler fs.exitFormStatus, AddressOf oknoKonfiguracja_exitFormStatus
         AddHandler fs.exitFormStatus, AddressOf oknoKonfiguracja_exitFormStatus
         fs.StartPosition = FormStartPosition.Manual
         fs.Left = x

@@ -77,6 +77,8 @@ Public Class oknoLogowanie
     End Property
 
     Public Sub run(ByVal x As Integer, ByVal y As Integer)
+        If fs.IsDisposed Then fs = New frmLogowanie
+        RemoveHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         AddHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         fs.StartPosition = FormStartPosition.Manual
         fs.Left = x
@@ -88,6 +90,8 @@ Public Class oknoLogowanie
     End Sub
 
     Public Sub run(ByVal par As Integer)
+        If fs.IsDisposed Then fs = New frmLogowanie
+        RemoveHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         AddHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         Select Case par
             Case 0
@@ -104,6 +108,8 @@ Public Class oknoLogowanie
     End Sub
 
     Public Sub run()
+        If fs.IsDisposed Then fs = New frmLogowanie
+        RemoveHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         AddHandler fs.ParamReader, AddressOf frmLogEvent_ParamReader
         fs.ConnectionString = _connectionString
         fs.MdiParent = _formMain
