@@ -144,6 +144,28 @@ Public Class SeparacjeTests
         Assert.Equal("Błędny numer PESEL kobiety 82072112355 (niezgodny z płcią)", text)
     End Sub
 
+    <Fact>
+    Public Sub GimnazjumEducationOfAManBornIn1980_ShowsTheWarningList_AndStopsTheSave()
+        Dim text = ZapiszZmieniona(Sub(k) Karty.Wybierz(k, "wyksz_m", "5"))
+
+        Assert.Equal(" 1 wykształcenie nie pasuje do daty urodzenia." & Environment.NewLine, text)
+    End Sub
+
+    <Fact>
+    Public Sub TwoChildren_FirstCustodyChoiceClearedAgain_HoldsTheSecondAtZero()
+        Dim karta = Nowa(Karty.Katalog(1))
+
+        Karty.Wpisz(karta, "liczba_dzieci", 2)
+        Karty.Wybierz(karta, "wladz_rodz1", "1")
+        Assert.True(Ui.Part(Of ComboBox)(karta, "wladz_rodz2").Enabled)
+
+        Karty.Wybierz(karta, "wladz_rodz1", "")
+
+        Assert.Equal({"wladz_rodz1=", "wladz_rodz2=0"}, Karty.Wartosci(karta, {"wladz_rodz1", "wladz_rodz2"}))
+        Assert.False(Ui.Part(Of ComboBox)(karta, "wladz_rodz2").Enabled)
+        Assert.Empty(_dialogs.Texts)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         _dialogs.Dispose()
         Ui.CloseAll()

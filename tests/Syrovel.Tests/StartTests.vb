@@ -211,6 +211,11 @@ Public Class StartTests
         Assert.Equal({True, True, True, False}, Menus(s))
         Assert.Equal({"brak danych", "brak danych", "brak danych"}, Panel(s))
         Assert.False(IO.File.Exists(Path.Combine(Application.StartupPath, "court.xml")))
+
+        ' Settings opened and closed still leave documents off while no court is chosen.
+        Menu(s, "MenuUstawienie").PerformClick()
+        Ui.Part(Of ToolStripMenuItem)(Child(Of Konfiguracja.frmKonfiguracja)(s), "ZamknijToolStripMenuItem").PerformClick()
+        Assert.Equal({True, True, True, False}, Menus(s))
     End Sub
 
     ''' <summary>
