@@ -1,7 +1,8 @@
 ''' <summary>
-''' Job 6 from the start window, with StartTests' helpers: the send login saved in the configuration
-''' window's "Uwierzytelnienie wysyłki" tab (web_conf.xml), then Dokument → Sprawdź połączenie z GUS
-''' against the GUS stand-in (stubs/GusStandIn, account in its settings.json).
+''' The GUS connection test from the start window, with StartTests' helpers: the send login saved
+''' in the configuration window's "Uwierzytelnienie wysyłki" tab (web_conf.xml), then Dokument →
+''' Sprawdź połączenie z GUS against the GUS stand-in (stubs/GusStandIn, account in its
+''' settings.json).
 ''' </summary>
 Partial Public Class StartTests
 

@@ -101,7 +101,7 @@ Friend Module Karty
     End Sub
 
     ''' <summary>
-    ''' A DataCalendar, DataNumTextBox or DataTextBox of 006 takes its value through Value.
+    ''' A DataCalendar, DataNumTextBox or DataTextBox of DALNORIO.Libs.EvbeRia takes its value through Value.
     ''' </summary>
     Public Sub Wpisz(karta As Form, nazwa As String, wartosc As Object)
         Ui.Part(Of Object)(karta, nazwa).Value = wartosc

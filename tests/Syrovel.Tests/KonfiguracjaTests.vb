@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 2 and 5: the configuration window (003) — users in table uzytkownicy, and the database
+''' The configuration window (Konfiguracja) — users in table uzytkownicy, and the database
 ''' tab's connection test that writes conf.xml beside the running program.
 ''' </summary>
 Public Class KonfiguracjaTests

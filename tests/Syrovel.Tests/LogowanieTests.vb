@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 3: the login window (004) as start.vb runs it, against the test database.
+''' The login window (Logowanie) as start.vb runs it, against the test database.
 ''' </summary>
 Public Class LogowanieTests
     Implements IDisposable

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 8: the D-R1 divorce card (FrmRozwody) as the catalogue opens it, against table rozwody:
+''' The D-R1 divorce card (FrmRozwody) as the catalogue opens it, against table rozwody:
 ''' Dopisz, the lists, Zapisz with its validators, load back.
 ''' </summary>
 Public Class RozwodyTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 4: the court list (005) as start.vb runs it, against the table sady.
+''' The court list (Sady) as start.vb runs it, against the table sady.
 ''' </summary>
 Public Class SadyTests
     Implements IDisposable

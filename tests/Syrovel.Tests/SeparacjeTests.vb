@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9: the D-S1 separation card (FrmSeparacje) as the catalogue opens it, against table
+''' The D-S1 separation card (FrmSeparacje) as the catalogue opens it, against table
 ''' separacje: Dopisz, dzial and the lists it locks, Zapisz with its validators, load back.
 ''' </summary>
 Public Class SeparacjeTests

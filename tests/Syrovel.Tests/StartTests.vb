@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1, 2, 4, 7 and 10 as the program joins them: the start window (001) shown as My.Application
+''' The program as it joins its parts: the start window (SYROVEL) shown as My.Application
 ''' shows it, with its splash, configuration, login, court choice, Obsługa aktów and exit.
 ''' </summary>
 Public Class StartTests
