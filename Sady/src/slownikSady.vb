@@ -21,7 +21,8 @@ Public Class slownikSady
     End Property
     Private WithEvents sady_event As frmSady
     ''' <summary>
-    ''' One form at a time per instance, and every run overload shows it; a closed form is replaced on the next run.
+    ''' One form at a time per instance, and every run overload shows it; a closed form is replaced
+    ''' on the next run.
     ''' </summary>
     Private fs As New frmSady
     Private _formMain
