@@ -152,7 +152,7 @@ namespace Controls.Tests
         }
 
         [Fact]
-        public void AValueLongerThanMaxSelectedIsRefused()
+        public void AValueLongerThanMaxSelectedOrWithAKeyNotInTheDictionaryIsRefused()
         {
             var list = new MultiCheckBox { MaxSelected = 2 };
             using (Ui.Show(list))
@@ -161,6 +161,10 @@ namespace Controls.Tests
                 list.Value = "An";
 
                 Assert.Throws<InvalidOperationException>(() => list.Value = "ABC");
+                Assert.Equal("An", list.Value);
+                Assert.Equal(new[] { 0 }, Indices(list));
+
+                Assert.Throws<InvalidOperationException>(() => list.Value = "BX");
                 Assert.Equal("An", list.Value);
                 Assert.Equal(new[] { 0 }, Indices(list));
             }

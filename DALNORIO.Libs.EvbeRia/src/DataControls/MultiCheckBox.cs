@@ -53,11 +53,23 @@ namespace DALNORIO.Libs.EvbeRia.DataControls
 					setting = true;
 					try
 					{
-						// A longer string throws before anything changes. With MaxSelected 3,
-						// "ABCD" fails and the old value stays.
+						// A longer string, or a key with no item, throws before any item is
+						// checked or cleared. With MaxSelected 3, "ABCD" fails and the old value
+						// stays.
 						if (value.ToString().Length > MaxSelected)
 						{
 							throw new InvalidOperationException("Podana wartość o liczbie znaków większej niż oczekiwana.");
+						}
+						foreach (char c in value.ToString())
+						{
+							if (c != NullChar)
+							{
+								SelectedValue = c.ToString();
+								if (!c.ToString().Equals(SelectedValue))
+								{
+									throw new InvalidOperationException("Podana wartość zawiera klucz spoza słownika.");
+								}
+							}
 						}
 						val = value.ToString();
 						foreach (int i in new System.Collections.ArrayList(CheckedIndices))
