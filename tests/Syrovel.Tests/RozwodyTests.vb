@@ -129,6 +129,14 @@ Public Class RozwodyTests
     End Sub
 
     <Fact>
+    Public Sub PeselOfElevenCharactersWithASign_IsRefusedAsNotElevenDigits()
+        ' Typing lets only digits in, but a pasted number keeps its sign.
+        Dim text = ZapiszZmieniona(Sub(k) Karty.Wpisz(k, "pesel_m", "+8003141235"))
+
+        Assert.Equal("Błąd w numerze PESEL mężczyzny. Numer PESEL +8003141235 nie jest ciągiem 11 cyfr", text)
+    End Sub
+
+    <Fact>
     Public Sub AlimonyOf5Zl_ShowsTheWarningList_AndStopsTheSave()
         Dim text = ZapiszZmieniona(Sub(k) Karty.Wpisz(k, "ali", 5))
 

@@ -83,7 +83,7 @@ Public Module KartyWspolne
             ' Eleven letters n in any case count as "no number" and are accepted without the digit
             ' or checksum tests.
             If PESEL.ToLower <> "nnnnnnnnnnn" Then
-                If Not (Long.TryParse(PESEL, lnum)) Then
+                If Not (Long.TryParse(PESEL, Globalization.NumberStyles.None, Globalization.CultureInfo.InvariantCulture, lnum)) Then
                     valOK = False
                     komunikat = "Błąd w numerze PESEL " & kogo & ". Numer PESEL " & PESEL & " nie jest ciągiem 11 cyfr"
                 Else
