@@ -304,8 +304,8 @@ Partial Public Class FrmRozwody
                 End If
             Next
             xmlOut = xmlDoc.OuterXml
-            ' A failure to create the folder or save is ignored, and the XML string is still
-            ' returned.
+            ' A failure to create the folder or save is shown in a message box, and the XML string
+            ' is still returned.
             Try
                 If Not (Directory.Exists(Application.StartupPath & "\XMLFiles")) Then Directory.CreateDirectory(Application.StartupPath & "\XMLFiles")
                 ' The number is 1 to 99999 padded to six digits, for example 42 gives
@@ -316,7 +316,7 @@ Partial Public Class FrmRozwody
                 Loop While File.Exists(plik)
                 xmlDoc.Save(plik)
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
 
             xmlDoc = Nothing
